@@ -1,0 +1,4 @@
+Partial Class MDI_SS
+    Inherits System.Windows.Forms.Form
+
+End Class
