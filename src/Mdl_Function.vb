@@ -1240,6 +1240,10 @@ Module Mdl_Function
         Exit Sub
     End Sub
 
+    Private Sub integrate(fnIndex As Integer, a As Double, b As Double, ByRef result As Double, ByRef relerr As Integer)
+        Throw New NotImplementedException()
+    End Sub
+
     ''' <summary>
     ''' Returns haz/(exp(-haz·X)·min((vartime - X)/da, 1)); with haz0 = 0.1, vartime = 5 and da = 2,
     ''' X = 1 gives ≈ 0.1105 and X = 4 gives ≈ 0.298. X = vartime divides by zero, and any P2cm_indx

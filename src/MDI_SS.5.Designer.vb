@@ -1,4 +1,0 @@
-Partial Class MDI_SS
-    Inherits System.Windows.Forms.Form
-
-End Class

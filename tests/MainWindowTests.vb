@@ -1,0 +1,84 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>The main window, its menu, the calculator window it opens and its two dialogs.</summary>
+Public Class MainWindowTests
+
+    <Fact>
+    Public Sub MainWindowStartsWithItsMenu()
+        Using main As New MDI_SS()
+            main.Show()
+            Assert.True(main.IsMdiContainer)
+            Assert.Equal("Sample Sizes for Clinical, Laboratory and Epidemiology Studies", main.Text)
+            Assert.Equal({"Sample Size Calculator", "&Windows", "&Help"},
+                         main.MainMenuStrip.Items.Cast(Of ToolStripItem)().Select(Function(it) it.Text).ToArray())
+            Assert.NotNull(main.Icon)
+            main.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenuItemOpensItsCalculatorWithLabelsAndGuide()
+        Using main As New MDI_SS()
+            Dim calc As Table_SS = OpenCalculator(main, "ComparisonOfTwoProportionsToolStripMenuItem")
+            Dim pr(-1) As String, pv(-1) As Integer
+            Call Para_Collection(31, pr, pv)
+            Assert.Equal(31, calc.p3code)
+            Assert.Equal(pr(0), calc.Text)
+            Assert.Equal(pr.Length - 1, calc.DGOption.RowCount)
+            Assert.Equal("Significance level, α", CStr(calc.DGOption.Rows(0).Cells(0).Value))
+            Assert.Equal(pr(pr.Length - 1), CStr(calc.DGOption.Rows(calc.DGOption.RowCount - 1).Cells(0).Value))
+            Assert.True(calc.DGOption.Rows(pv(2)).ReadOnly)
+            calc.DGOption.CurrentCell = calc.DGOption.Rows(2).Cells(1)
+            Dim rq As String = ""
+            RTBp3_ParaGuide(31, CStr(calc.DGOption.Rows(2).Cells(0).Value), 3, rq)
+            Assert.StartsWith(pr(0), calc.RTBp3_Guide.Text)
+            Assert.Contains(rq, calc.RTBp3_Guide.Text)
+            main.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProportionalOddsOpensTheChosenCategoryCountAndCancelOpensNone()
+        Using main As New MDI_SS()
+            main.Show()
+            WhenShown(Of DialogOrdinal)(Sub(d)
+                                            d.NUD_CatGrps.Value = 4
+                                            d.BTOrd_OK.PerformClick()
+                                        End Sub)
+            Dim calc As Table_SS = OpenCalculator(main, "ProportionalOddsToolStripMenuItem")
+            Assert.NotNull(calc)
+            Assert.Equal(424, calc.p3code)
+            WhenShown(Of DialogOrdinal)(Sub(d) d.BTOrd_Cancel.PerformClick())
+            Assert.Null(OpenCalculator(main, "ProportionalOddsToolStripMenuItem"))
+            main.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CloseAllClosesTheOpenCalculators()
+        Using main As New MDI_SS()
+            OpenCalculator(main, "TwoSampleTTestEqualVarianceToolStripMenuItem")
+            OpenCalculator(main, "PearsonToolStripMenuItem")
+            Assert.Equal(2, main.MdiChildren.Length)
+            main.CloseAllToolStripMenuItem.PerformClick()
+            Assert.Empty(main.MdiChildren)
+            main.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutOpensTheAboutBox()
+        Using main As New MDI_SS()
+            main.Show()
+            Dim shown As String = Nothing
+            WhenShown(Of AboutForm)(Sub(f)
+                                        shown = f.LBAbout_Name.Text
+                                        f.BTAbout_OK.PerformClick()
+                                    End Sub)
+            main.AboutToolStripMenuItem.PerformClick()
+            Assert.Equal(main.Text, shown)
+            main.Close()
+        End Using
+    End Sub
+
+End Class
