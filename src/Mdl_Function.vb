@@ -1240,8 +1240,65 @@ Module Mdl_Function
         Exit Sub
     End Sub
 
+    ''' <summary>
+    ''' ∫ from a to b of the integrand fnIndex selects (2 = FxxP2, the only one) by globally adaptive
+    ''' Gauss-Kronrod 7/15 (QUADPACK QAG, Piessens et al. 1983). relerr is a status: 0 accuracy
+    ''' reached, 1 subdivision limit hit (result is the best estimate), 2 unknown fnIndex.
+    ''' </summary>
     Private Sub integrate(fnIndex As Integer, a As Double, b As Double, ByRef result As Double, ByRef relerr As Integer)
-        Throw New NotImplementedException()
+        result = 0
+        If fnIndex <> 2 Then
+            relerr = 2
+            Exit Sub
+        End If
+        ' Kronrod nodes from the end inwards; the odd ones (1, 3, 5) and the centre are the Gauss nodes.
+        Dim xgk() As Double = {0.991455371120812639, 0.949107912342758525, 0.864864423359769073, 0.74153118559939444,
+            0.586087235467691130, 0.405845151377397167, 0.207784955007898468, 0}
+        Dim wgk() As Double = {0.022935322010529225, 0.063092092629978553, 0.104790010322250184, 0.140653259715525919,
+            0.169004726639267903, 0.190350578064785410, 0.204432940075298892, 0.209482141084727828}
+        Dim wg() As Double = {0.129484966168869693, 0.279705391489276668, 0.381830050505118945, 0.417959183673469388}
+        Const limit As Integer = 2000
+        ' Static keeps the work arrays between the many calls from intgalt's bisections.
+        Static lo(limit - 1), hi(limit - 1), res(limit - 1), er(limit - 1) As Double
+        Dim todo() As Integer = {0}
+        Dim cnt As Integer = 1
+        lo(0) = a
+        hi(0) = b
+        Do
+            For Each i As Integer In todo
+                Dim c As Double = (lo(i) + hi(i)) / 2, h As Double = (hi(i) - lo(i)) / 2
+                Dim fc As Double = FxxP2(c)
+                Dim rk As Double = wgk(7) * fc, rg As Double = wg(3) * fc
+                For j As Integer = 0 To 6
+                    Dim f2 As Double = FxxP2(c - h * xgk(j)) + FxxP2(c + h * xgk(j))
+                    rk += wgk(j) * f2
+                    If j Mod 2 = 1 Then rg += wg(j \ 2) * f2
+                Next
+                res(i) = rk * h
+                er(i) = Math.Abs((rk - rg) * h)
+            Next
+            Dim errSum As Double = 0, worst As Integer = 0
+            result = 0
+            For i As Integer = 0 To cnt - 1
+                result += res(i)
+                errSum += er(i)
+                If er(i) > er(worst) Then worst = i
+            Next
+            If errSum <= Math.Max(0.0000000000001, 0.0000000001 * Math.Abs(result)) Then
+                relerr = 0
+                Exit Sub
+            End If
+            If cnt = limit Then
+                relerr = 1
+                Exit Sub
+            End If
+            ' Bisect the piece with the largest error; both halves are integrated on the next pass.
+            lo(cnt) = (lo(worst) + hi(worst)) / 2
+            hi(cnt) = hi(worst)
+            hi(worst) = lo(cnt)
+            todo = {worst, cnt}
+            cnt += 1
+        Loop
     End Sub
 
     ''' <summary>

@@ -1941,7 +1941,7 @@ Public Class Table_SS
                 ' B is passed before A.
                 nSWE = SWE_N(sweB, sweA, sweSteps, sweP)
 
-                DGOption.Rows.Item(5).Cells(gCol).Value = nSWE
+                DGOption.Rows.Item(5).Cells(gCol).Value = CStr(nSWE)
 
             Case 191
                 Dim rCorr As Single
