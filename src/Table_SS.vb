@@ -1438,7 +1438,7 @@ Public Class Table_SS
                 rateE = DGOption.Rows.Item(6).Cells(gCol).Value
                 nPeriods = DGOption.Rows.Item(7).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(8).Cells(gCol).Value
-                If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
+                If DGOption.Rows.Item(9).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
