@@ -832,7 +832,7 @@ Public Class Table_SS
 
                 NT = PMS_NoBkgrd(nGroups, pmsRate, beta)
 
-                DGOption.Rows.Item(5).Cells(gCol).Value = CStr(NT)
+                DGOption.Rows.Item(4).Cells(gCol).Value = CStr(NT)
 
             Case 66
                 Dim bk1, bk2 As Single
@@ -864,8 +864,8 @@ Public Class Table_SS
 
                 Call PMS_unknBkGrd(alpha, beta, bk1, bk2, bk3, nSided, nCases, nControls, NT)
 
-                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nCases)
-                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nControls)
+                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nCases)
+                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nControls)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 68
@@ -884,8 +884,8 @@ Public Class Table_SS
 
                 Call PMS_MCaseControl(alpha, beta, bk1, bk2, bk3, nSided, nCases, nControls, NT)
 
-                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nCases)
-                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nControls)
+                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nCases)
+                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nControls)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 71
