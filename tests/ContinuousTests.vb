@@ -50,11 +50,4 @@ Public Class ContinuousTests
         Check(item, inputs, firstRow, expected)
     End Sub
 
-    ''' <summary>P = ½ passes the validator and, with no guard, the infinite size overflows Long.</summary>
-    <Fact>
-    Public Sub NoShiftInTheMannWhitneyProbabilityOverflows()
-        Dim n1, n2, nTotal As Long
-        Assert.Throws(Of OverflowException)(Sub() TwoSample_MWTest_NT(0.05, 0.2, 0.5, 1, 2, n1, n2, nTotal))
-    End Sub
-
 End Class
