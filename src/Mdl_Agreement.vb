@@ -201,7 +201,7 @@ Module Mdl_Agreement
             If lfN > 0 Then
                 Dim u As Double = 0
                 For k As Long = 0 To n
-                    u += BinomPmf(n, k, prev) * condPower(CInt(k))
+                    u += BinPmf(n, k, prev) * condPower(CInt(k))
                 Next
                 If u >= power Then
                     NT = n
@@ -215,16 +215,11 @@ Module Mdl_Agreement
         lfN = 0
     End Sub
 
-    ''' <summary>Binomial probability C(n,k)·p^k·(1−p)^(n−k) in Double, through Gammaln.</summary>
-    Private Function BinomPmf(n As Long, k As Long, p As Double) As Double
-        Return Math.Exp(Gammaln(n + 1) - Gammaln(k + 1) - Gammaln(n - k + 1) + k * Math.Log(p) + (n - k) * Math.Log(1 - p))
-    End Function
-
     ''' <summary>Upper tail P(X ≥ c) of X ~ Bin(n, p), summed in Double.</summary>
     Private Function BinomUpper(n As Long, c As Long, p As Double) As Double
         Dim s As Double = 0
         For j As Long = c To n
-            s += BinomPmf(n, j, p)
+            s += BinPmf(n, j, p)
         Next
         Return s
     End Function

@@ -383,6 +383,16 @@ Module Mdl_Function
     End Function
 
     ''' <summary>
+    ''' Binomial probability b(x; n, p) in Double, through Gammaln; a zero power of p or 1 - p is 1.
+    ''' </summary>
+    Public Function BinPmf(n As Long, x As Long, p As Double) As Double
+        Dim lg As Double = Gammaln(n + 1) - Gammaln(x + 1) - Gammaln(n - x + 1)
+        If x > 0 Then lg += x * Math.Log(p)
+        If n > x Then lg += (n - x) * Math.Log(1 - p)
+        Return Math.Exp(lg)
+    End Function
+
+    ''' <summary>
     ''' Returns |A| with the sign of B; B = 0 counts as positive, so DSIGN(-3, 0) = 3.
     ''' </summary>
     Public Function DSIGN(A As Double, B As Double) As Double

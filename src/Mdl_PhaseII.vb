@@ -256,14 +256,4 @@ Module Mdl_PhaseII
         Return 0
     End Function
 
-    ''' <summary>
-    ''' Binomial probability b(x; n, p) in Double, through Gammaln; a zero power of p or 1 - p is 1.
-    ''' </summary>
-    Private Function BinPmf(n As Long, x As Long, p As Double) As Double
-        Dim lg As Double = Gammaln(n + 1) - Gammaln(x + 1) - Gammaln(n - x + 1)
-        If x > 0 Then lg += x * Math.Log(p)
-        If n > x Then lg += (n - x) * Math.Log(1 - p)
-        Return Math.Exp(lg)
-    End Function
-
 End Module
