@@ -87,15 +87,19 @@ Public Class Table_SS
         '2) One sided and two sided selection 
         Dim z_y = pv(3)
         ' pv(3) is the row index of the one-/two-sided choice; 0 or less means the method has
-        ' none. A fresh combo cell replaces the current cell each time that row is selected.
+        ' none. Outside Mono a fresh combo cell replaces the current cell each time that row is
+        ' selected.
         If z_y > 0 And y = z_y Then
             ' These two strings are compared literally in ComputeP3ss. Only an exact "One-sided"
             ' gives nSided = 1; anything else, blank included, counts as two-sided. Case 2121
             ' instead halves alpha only on an exact "Two-sided".
             ComboboxCell.Items.Add("One-sided")
             ComboboxCell.Items.Add("Two-sided")
-            ' Column 0 holds the labels and must stay a text cell.
-            If x > 0 Then
+            ' Column 0 holds the labels and must stay a text cell. Under Mono the swap inserts the
+            ' combo cell beside the old one instead of replacing it, and its drop-down can't be
+            ' edited anyway, so there the cell stays a text cell that takes One-sided or Two-sided
+            ' typed in.
+            If x > 0 AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
                 DGOption.Item(x, y) = ComboboxCell
             End If
         End If

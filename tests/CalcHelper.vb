@@ -27,8 +27,8 @@ Friend Module CalcHelper
     End Function
 
     ''' <summary>
-    ''' Opens the calculator, types inputs into rows 0, 1, ... of option column 1, moves the current
-    ''' cell, and returns every row of that column as text.
+    ''' Opens the calculator, types inputs into rows 0, 1, ... of option column 1 through the cell's
+    ''' editor, moves the current cell, and returns every row of that column as text.
     ''' </summary>
     Friend Function Compute(itemName As String, ParamArray inputs() As String) As String()
         Dim main As New MDI_SS()
@@ -37,7 +37,9 @@ Friend Module CalcHelper
             Dim grid As DataGridView = calc.DGOption
             For r As Integer = 0 To inputs.Length - 1
                 grid.CurrentCell = grid.Rows(r).Cells(1)
-                grid.Rows(r).Cells(1).Value = inputs(r)
+                grid.BeginEdit(False)
+                grid.EditingControl.Text = inputs(r)
+                grid.EndEdit()
             Next
             grid.CurrentCell = grid.Rows(0).Cells(2)
             Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CStr(row.Cells(1).Value)).ToArray()
