@@ -850,7 +850,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                DGOption.Rows.Item(6).Cells(gCol).Value = PMS_BkGrd(alpha, beta, bk1, bk2, nSided)
+                DGOption.Rows.Item(6).Cells(gCol).Value = CStr(PMS_BkGrd(alpha, beta, bk1, bk2, nSided))
 
             Case 67
                 Dim bk1, bk2, bk3 As Single

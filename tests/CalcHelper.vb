@@ -28,7 +28,8 @@ Friend Module CalcHelper
 
     ''' <summary>
     ''' Opens the calculator, types inputs into rows 0, 1, ... of option column 1 through the cell's
-    ''' editor, moves the current cell, and returns every row of that column as text.
+    ''' editor, moves the current cell, moves it once more as a user clicks on after the results, and
+    ''' returns every row of that column as text.
     ''' </summary>
     Friend Function Compute(itemName As String, ParamArray inputs() As String) As String()
         Dim main As New MDI_SS()
@@ -42,6 +43,7 @@ Friend Module CalcHelper
                 grid.EndEdit()
             Next
             grid.CurrentCell = grid.Rows(0).Cells(2)
+            grid.CurrentCell = grid.Rows(1).Cells(2)
             Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(row) CStr(row.Cells(1).Value)).ToArray()
         Finally
             main.Close()

@@ -70,24 +70,4 @@ Public Class PhaseIITests
         CheckRows(item, "0.05|0.8|0.4|0.3", expected)
     End Sub
 
-    ''' <summary>
-    ''' The SWE result is written as text, so the next cell move, which compares the last row with "",
-    ''' keeps it instead of throwing.
-    ''' </summary>
-    <Fact>
-    Public Sub SweResultSurvivesTheNextCellMove()
-        Using main As New MDI_SS()
-            Dim grid As DataGridView = OpenCalculator(main, "SimonWittesAndEllenbergToolStripMenuItem").DGOption
-            Dim inputs() As String = {"0.15", "0.2", "0.9", "2"}
-            For r As Integer = 0 To 3
-                grid.CurrentCell = grid.Rows(r).Cells(1)
-                grid.Rows(r).Cells(1).Value = inputs(r)
-            Next
-            grid.CurrentCell = grid.Rows(0).Cells(2)
-            grid.CurrentCell = grid.Rows(1).Cells(2)
-            Assert.Equal("29", grid.Rows(5).Cells(1).Value)
-            main.Close()
-        End Using
-    End Sub
-
 End Class
