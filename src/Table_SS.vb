@@ -2261,8 +2261,13 @@ Public Class Table_SS
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' LinkData is the URL set in Load; Process.Start hands it to the shell, which opens it in
-        ' the default browser.
-        System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+        ' the default browser. Mono can't hand a URL to the shell and throws, so there xdg-open
+        ' is started with the URL and passes it to the desktop's browser.
+        If Type.GetType("Mono.Runtime") Is Nothing Then
+            System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
+        Else
+            System.Diagnostics.Process.Start("xdg-open", e.Link.LinkData.ToString())
+        End If
     End Sub
 
 End Class

@@ -81,4 +81,33 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WebLinkHandsItsUrlToTheBrowser()
+        ' BROWSER names a script that writes the URL it is given into a file, as xdg-open hands it on.
+        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        Dim script As String = IO.Path.Combine(dir, "browser.sh")
+        Dim opened As String = IO.Path.Combine(dir, "opened.txt")
+        IO.File.WriteAllText(script, "printf '%s' ""$1"" > """ & opened & ".part"" && mv """ & opened & ".part"" """ & opened & """" & vbLf)
+        Dim before As String = Environment.GetEnvironmentVariable("BROWSER")
+        Environment.SetEnvironmentVariable("BROWSER", "sh " & script)
+        Try
+            Using main As New MDI_SS()
+                Dim calc As Table_SS = OpenCalculator(main, "ComparisonOfTwoProportionsToolStripMenuItem")
+                Dim link As LinkLabel = calc.LinkLabel1
+                GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                    .Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+                Dim waited As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+                Do Until IO.File.Exists(opened) OrElse waited.Elapsed.TotalSeconds > 5
+                    Threading.Thread.Sleep(100)
+                Loop
+                Assert.Equal("https://samplesize-author-pages.example", IO.File.ReadAllText(opened))
+                main.Close()
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("BROWSER", before)
+            IO.Directory.Delete(dir, True)
+        End Try
+    End Sub
+
 End Class
