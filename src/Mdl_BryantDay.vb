@@ -21,8 +21,6 @@ Module Mdl_BryantDay
         Dim resultArr(6) As Long
         BryantDayDLL = False
 
-        MsgBox(Pr0 & Pr1)
-
         Retval = fnBryantDaydll(Pr0, Pr1, Pt0, Pt1, alpha_R, alpha_T, beta, resultArr, ArrSize)
 
         If Retval = 1 Then

@@ -165,7 +165,6 @@ Module Mdl_Continuous
             Dim g4 As Double = ((((79.0# * z2 + 776.0#) * z2 + 1482.0#) * z2 - 1920.0#) * z2 - 945.0#) * zp / 92160.0#
             Return zp + g1 / nu + g2 / nu ^ 2 + g3 / nu ^ 3 + g4 / nu ^ 4
         End If
-        ' beta_fun builds Γ in linear space, which is why it serves only below ν = 30.
         Dim lo As Double = 0.0#, hi As Double = 1000000.0#
         For i As Integer = 1 To 100
             Dim t As Double = (lo + hi) / 2.0#

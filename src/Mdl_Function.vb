@@ -145,7 +145,7 @@ Module Mdl_Function
         ' This function returns the unnormalized binomial probability at R.
         ' 1 <= r <= n - 1
         Dim BC As Double
-        Dim Bino As Single
+        Dim Bino As Double
         Dim bm_exp As Boolean
 
         Dim dbl_gamL1 As Double
@@ -201,7 +201,7 @@ Module Mdl_Function
                 Bino = BC * (10 ^ 150) * (p ^ R) * (10 ^ 150) * (q ^ (n - R)) * 10 ^ 150
             ElseIf bm_boundary > 3 Then
                 Bino = BC * (10 ^ 150) * (p ^ R) * (10 ^ 150) * (q ^ (n - R)) * 10 ^ 150
-                For k As Integer = 3 To bm_boundary
+                For k As Integer = 4 To bm_boundary
                     Bino = Bino * 10 ^ 150
                 Next
             End If
@@ -306,12 +306,11 @@ Module Mdl_Function
     End Function
 
     ''' <summary>
-    ''' Returns ln B(A, B) from gamma values taken in linear space, so each GammaC call must stay
-    ''' finite.
+    ''' Returns ln B(A, B) as a sum of Gammaln values, so it stays finite where Γ itself overflows.
     ''' </summary>
     Private Function betaC(A As Double, B As Double) As Double
         Dim dbl_beta As Double
-        dbl_beta = Math.Log(GammaC(A) * GammaC(B) / GammaC(A + B))
+        dbl_beta = Gammaln(A) + Gammaln(B) - Gammaln(A + B)
         Return dbl_beta
     End Function
 

@@ -88,7 +88,7 @@ Module Mdl_P3Guide
     Private Function strSS_AR_K() As String
         'Sample Size with Allocation ratio text
         Dim StrTemp As String
-        StrTemp = "Sample size refers to the minimum number of clusters required for the study. " & vbNewLine & "kS denotes the number of patients required in standard group" & vbNewLine & "kT denotes the number of patients required in test group" & vbNewLine & "kS = nT if the allocation ratio, φ = 1" & vbNewLine & "Total sample size K is the total number of clusters required."
+        StrTemp = "Sample size refers to the minimum number of clusters required for the study. " & vbNewLine & "kS denotes the number of clusters required in standard group" & vbNewLine & "kT denotes the number of clusters required in test group" & vbNewLine & "kS = kT if the allocation ratio, φ = 1" & vbNewLine & "Total sample size K is the total number of clusters required."
         strSS_AR_K = StrTemp
     End Function
     ''' <summary>
@@ -712,7 +712,7 @@ Module Mdl_P3Guide
                     If R = 3 Then
                         StrTemp = StrTemp & ptxt & " :" & vbNewLine & "This refers to the hazard ratio for the null hypothesis.Value must be positive."
                     ElseIf R = 4 Then
-                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "This refers to the hazard ratio for the null hypothesis.Value must be positive."
+                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "This refers to the hazard ratio for the alternative hypothesis.Value must be positive."
                     ElseIf R = 5 Then
                         StrTemp = StrTemp & ptxt & " :" & vbNewLine & "This refers to the event rate in the standard arm of the study.Value must be between 0 and 1."
                     ElseIf R = 6 Then
@@ -748,10 +748,13 @@ Module Mdl_P3Guide
                     Else : StrTemp = ""
                     End If
                 Case 1242
-                    StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Refers to the coefficient of variation for the standard group. Values must be between 0 and 1."
-                    StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Refers to the coefficient of variation for the test group. Values must be between 0 and 1."
-                    StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Refers to the maximum duration of follow-up of the individuals in the clusters. Values must be positive."
-                    If R > 10 Then
+                    If R = 5 Then
+                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Refers to the coefficient of variation for the standard group. Values must be between 0 and 1."
+                    ElseIf R = 6 Then
+                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Refers to the coefficient of variation for the test group. Values must be between 0 and 1."
+                    ElseIf R = 7 Then
+                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Refers to the maximum duration of follow-up of the individuals in the clusters. Values must be positive."
+                    ElseIf R > 10 Then
                         StrTemp = StrTemp & strSS_AR_K()
                     Else
                         StrTemp = ""
@@ -933,7 +936,7 @@ Module Mdl_P3Guide
                 ' by one compared with 174. Results begin above row 7 instead of above row 6.
                 Case 175
                     If R = 1 Then
-                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Pre-specified response rate below which there is no further interest in the treatment. Values must be between 0 and 1. Must be smaller than the " & ptxt
+                        StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Pre-specified response rate below which there is no further interest in the treatment. Values must be between 0 and 1. Must be smaller than the Target Response Rate, πNew"
                     ElseIf R = 2 Then
                         StrTemp = StrTemp & ptxt & " :" & vbNewLine & "Pre-specified response rate above which the treatment is regarded as effectively active. Values must be between 0 and 1."
                     ElseIf R = 3 Then

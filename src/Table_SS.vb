@@ -87,8 +87,8 @@ Public Class Table_SS
         '2) One sided and two sided selection 
         Dim z_y = pv(3)
         ' pv(3) is the row index of the one-/two-sided choice; 0 or less means the method has
-        ' none. Outside Mono a fresh combo cell replaces the current cell each time that row is
-        ' selected.
+        ' none. Outside Mono a fresh combo cell replaces the current cell the first time that row
+        ' is selected, and keeps the chosen side after that.
         If z_y > 0 And y = z_y Then
             ' These two strings are compared literally in ComputeP3ss. Only an exact "One-sided"
             ' gives nSided = 1; anything else, blank included, counts as two-sided. Case 2121
@@ -99,7 +99,7 @@ Public Class Table_SS
             ' combo cell beside the old one instead of replacing it, and its drop-down can't be
             ' edited anyway, so there the cell stays a text cell that takes One-sided or Two-sided
             ' typed in.
-            If x > 0 AndAlso Type.GetType("Mono.Runtime") Is Nothing Then
+            If x > 0 AndAlso Type.GetType("Mono.Runtime") Is Nothing AndAlso Not TypeOf DGOption.Item(x, y) Is DataGridViewComboBoxCell Then
                 DGOption.Item(x, y) = ComboboxCell
             End If
         End If
@@ -182,7 +182,9 @@ Public Class Table_SS
 
         If DGOption.CurrentCell.RowIndex <> my Then
             ' Every other editable cell uses a TextBox editor, which gets the digit-and-point
-            ' filter.
+            ' filter. The grid reuses that editor, so the filter is taken off before it is hooked
+            ' on again.
+            RemoveHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress1
             AddHandler CType(e.Control, TextBox).KeyPress, AddressOf TextBox_keyPress1
         End If
 
@@ -208,10 +210,9 @@ Public Class Table_SS
     '-------------------------------------------------- Cell Validation
 
     Private Sub DGOption_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DGOption.CellValidating
-        ' Rules run only when the text starts with a digit. An empty cell converts to Chr(0) and
-        ' the drop-down text starts with a letter, so both pass with no checks, as does a value
-        ' typed as ".5".
-        If Char.IsDigit(CChar(e.FormattedValue)) Then
+        ' Rules run only when the text starts with a digit or a point. An empty cell converts to
+        ' Chr(0) and the drop-down text starts with a letter, so both pass with no checks.
+        If Char.IsDigit(CChar(e.FormattedValue)) Or CChar(e.FormattedValue) = "." Then
 
             ' The row label, not the row index, picks the rules. Matching is by substring, so the
             ' label wording from Para_Collection is part of the validation. One label can meet
@@ -219,8 +220,13 @@ Public Class Table_SS
             ' leaving the cell.
             Dim x As String = DGOption.Rows(e.RowIndex).Cells(0).Value
             ' The text is converted once to Double here, and all range tests below use that
-            ' number.
-            Dim y As Double = e.FormattedValue
+            ' number. The key filter lets through text such as "1.2.3" or ".", which is no number.
+            Dim y As Double
+            If Not Double.TryParse(e.FormattedValue, y) Then
+                MessageBox.Show("Please enter a number", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                e.Cancel = True
+                Exit Sub
+            End If
 
             Dim c0, c1, c2, c3, c4, c5, c6, c7, c8, c9, c10, c11, c12, c13 As Integer
 

@@ -66,4 +66,25 @@ Public Class ClusterTests
         Check("CrosssectionalToolStripMenuItem", inputs, 9, expected)
     End Sub
 
+    ''' <summary>
+    ''' The rate calculator's guide describes the cv and FU inputs (rows 4 to 6) one at a time, and
+    ''' gives its result rows the cluster-count text alone.
+    ''' </summary>
+    <Theory>
+    <InlineData(4, "coefficient of variation for the standard group")>
+    <InlineData(5, "coefficient of variation for the test group")>
+    <InlineData(6, "maximum duration of follow-up")>
+    <InlineData(11, "minimum number of clusters required for the study")>
+    Public Sub RateOutcomeGuideFitsTheSelectedRow(row As Integer, text As String)
+        Using main As New MDI_SS()
+            Dim calc As Table_SS = OpenCalculator(main, "RateOutcomeToolStripMenuItem")
+            calc.DGOption.CurrentCell = calc.DGOption.Rows(row).Cells(1)
+            Dim guide As String = calc.RTBp3_Guide.Text
+            Assert.Contains(text, guide)
+            ' At most one input description: the result rows had all three before the cluster text.
+            Assert.InRange(guide.Split({"Refers to"}, StringSplitOptions.None).Length - 1, 0, 1)
+            main.Close()
+        End Using
+    End Sub
+
 End Class

@@ -37,6 +37,42 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The key filter lets "1.2.3" and ".0" through. Leaving the cell shows an "Invalid Input"
+    ''' message, no number for the first and α outside (0, 1) for the second, and keeps the text in
+    ''' the editor.
+    ''' </summary>
+    <Theory>
+    <InlineData("1.2.3")>
+    <InlineData(".0")>
+    Public Sub TextThatIsNoValidNumberIsRefused(typed As String)
+        Using main As New MDI_SS()
+            Dim calc As Table_SS = OpenCalculator(main, "ComparisonOfTwoProportionsToolStripMenuItem")
+            Dim grid As DataGridView = calc.DGOption
+            Dim caption As String = Nothing
+            ' Under Mono a message box is a form of its own, closed here once it shows.
+            Dim tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                     If box IsNot Nothing Then
+                                         tmr.Stop()
+                                         caption = box.Text
+                                         box.Close()
+                                     End If
+                                 End Sub
+            tmr.Start()
+            grid.CurrentCell = grid.Rows(0).Cells(1)
+            grid.BeginEdit(False)
+            grid.EditingControl.Text = typed
+            grid.CurrentCell = grid.Rows(1).Cells(1)
+            tmr.Dispose()
+            Assert.Equal("Invalid Input", caption)
+            Assert.Equal(0, grid.CurrentCell.RowIndex)
+            Assert.Equal(typed, grid.EditingControl.Text)
+            main.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ProportionalOddsOpensTheChosenCategoryCountAndCancelOpensNone()
         Using main As New MDI_SS()

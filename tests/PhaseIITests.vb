@@ -47,14 +47,16 @@ Public Class PhaseIITests
 
     ''' <summary>
     ''' Ends of the Bayesian size searches: no overall size up to nSim = 90 ("C"), no stage-1 size
-    ''' ("B"), λ2 not above λ1 ("A"), and the original version (ε 0.05, nprior 3), whose smallest
-    ''' stage 1 of 9 and stage 2 of 4 bind.
+    ''' ("B"), λ2 not above λ1 ("A"), the original version (ε 0.05, nprior 3), whose smallest
+    ''' stage 1 of 9 and stage 2 of 4 bind, and a prior worth 180 patients, where a + b of the
+    ''' Beta posterior passes 171 and Γ alone would overflow.
     ''' </summary>
     <Theory>
     <InlineData("0.3|0.05|0.2|0.6|0.97|4", "C", "C")>
     <InlineData("0.3|0.05|0.2|0.99|0.995|4", "B", "B")>
     <InlineData("0.3|0.05|0.2|0.8|0.8|4", "A", "A")>
     <InlineData("0.3|0.05|0.3|0.6|0.7|3", "3/9", "7/18")>
+    <InlineData("0.3|0.05|0.3|0.6|0.7|180", "11/29", "26/72")>
     Public Sub BayesianSearchEndsAndLetters(inputs As String, stage1 As String, overall As String)
         CheckRows("BayesianTwostageSingleThresholdToolStripMenuItem", inputs, "8=" & stage1 & " 9=" & overall)
     End Sub
