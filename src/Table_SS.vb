@@ -82,14 +82,14 @@ Public Class Table_SS
 
         '1) Parameters
 
-        Dim n_p = pv(2)
+        Dim nInputs As Integer = pv(2)
 
         '2) One sided and two sided selection 
-        Dim z_y = pv(3)
+        Dim sidedRow As Integer = pv(3)
         ' pv(3) is the row index of the one-/two-sided choice; 0 or less means the method has
         ' none. Outside Mono a fresh combo cell replaces the current cell the first time that row
         ' is selected, and keeps the chosen side after that.
-        If z_y > 0 And y = z_y Then
+        If sidedRow > 0 And y = sidedRow Then
             ' These two strings are compared literally in ComputeP3ss. Only an exact "One-sided"
             ' gives nSided = 1; anything else, blank included, counts as two-sided. Case 2121
             ' instead halves alpha only on an exact "Two-sided".
@@ -108,7 +108,7 @@ Public Class Table_SS
         For j = 1 To 8
             ' Only input rows 0 to pv(2) - 1 are counted, the sidedness row among them, so a
             ' column is computed only after the side has been chosen too.
-            For i = 0 To n_p - 1
+            For i = 0 To nInputs - 1
                 ' With late binding, a Nothing value compares equal to "", so cells never touched
                 ' count as empty, just like cleared ones.
                 If Not DGOption.Rows(i).Cells(j).Value = "" Then
@@ -118,7 +118,7 @@ Public Class Table_SS
             ' An empty last row means this column has no current result, since CellValueChanged
             ' clears every result row whenever an input changes. Without this test every selection
             ' change would rerun the calculation for every complete column.
-            If k(j) = n_p AndAlso DGOption.Rows(DGOption.RowCount - 1).Cells(j).Value = "" Then
+            If k(j) = nInputs AndAlso DGOption.Rows(DGOption.RowCount - 1).Cells(j).Value = "" Then
                 ' After the For loop, i equals pv(2), one past the last input row.
                 ComputeP3ss(j, i)
             End If
@@ -126,12 +126,9 @@ Public Class Table_SS
 
         '4)Guide 
         Dim rq As String = ""
-        ' The row number is passed one-based to the guide routine; x1 is the label text that names
-        ' the parameter.
-        Dim y1 As Integer = y + 1
-        Dim x1 As String = DGOption.Rows(y).Cells(0).Value
-
-        RTBp3_ParaGuide(mfm_p3choice, x1, y1, rq)
+        ' The guide routine gets the label text that names the parameter and the row number,
+        ' one-based.
+        RTBp3_ParaGuide(mfm_p3choice, DGOption.Rows(y).Cells(0).Value, y + 1, rq)
 
         ' Me.Text holds the method title set in Show_P3Grid, so the guide always starts with the
         ' method name.
@@ -147,17 +144,17 @@ Public Class Table_SS
     Private Sub DGOption_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DGOption.CellValueChanged
         ' Skips any call made while the grid has no rows.
         If DGOption.Rows.Count > 0 Then
-            Dim rswp, nn As Integer
+            Dim firstResultRow, nn As Integer
             Dim pr(-1) As String, pv(-1) As Integer
 
             Call Para_Collection(mfm_p3choice, pr, pv)
-            rswp = pv(2)
+            firstResultRow = pv(2)
 
             ' Editing a row above pv(2) also clears column 0 of every result row, so when
             ' Show_P3Grid writes an input-row label the result-row labels are blanked. Show_P3Grid
             ' writes labels top-down, so the result labels go in after those clears and survive.
-            If e.RowIndex < rswp Then
-                For nn = rswp To DGOption.RowCount - 1
+            If e.RowIndex < firstResultRow Then
+                For nn = firstResultRow To DGOption.RowCount - 1
                     DGOption.Rows(nn).Cells(e.ColumnIndex).Value = ""
                 Next
             End If
@@ -178,9 +175,9 @@ Public Class Table_SS
 
         ' Row index of the sidedness drop-down. Its editing control is a ComboBox, so the TextBox
         ' cast below would fail there.
-        Dim my = zv(3)
+        Dim sidedRow As Integer = zv(3)
 
-        If DGOption.CurrentCell.RowIndex <> my Then
+        If DGOption.CurrentCell.RowIndex <> sidedRow Then
             ' Every other editable cell uses a TextBox editor, which gets the digit-and-point
             ' filter. The grid reuses that editor, so the filter is taken off before it is hooked
             ' on again.
@@ -194,7 +191,7 @@ Public Class Table_SS
 
         ' Digits only. Unlike TextBox_keyPress1 it also blocks '.' and Backspace, so it fits
         ' whole-number entry only.
-        If Not Char.IsDigit(CChar(CStr(e.KeyChar))) Then
+        If Not Char.IsDigit(e.KeyChar) Then
             e.Handled = True
         End If
 
@@ -203,7 +200,7 @@ Public Class Table_SS
     Private Sub TextBox_keyPress1(sender As Object, e As KeyPressEventArgs)
         ' Allows digits, '.' and Backspace (Keys.Back is 8, the Backspace character code). Every
         ' other key, '-' included, is swallowed, so negative numbers cannot be typed.
-        If Not (Char.IsDigit(CChar(CStr(e.KeyChar))) Or e.KeyChar = "." Or Asc(e.KeyChar) = Keys.Back) Then
+        If Not (Char.IsDigit(e.KeyChar) Or e.KeyChar = "." Or Asc(e.KeyChar) = Keys.Back) Then
             e.Handled = True
         End If
     End Sub
@@ -218,25 +215,25 @@ Public Class Table_SS
             ' label wording from Para_Collection is part of the validation. One label can meet
             ' several rules; each failing rule shows its own message, and any one of them cancels
             ' leaving the cell.
-            Dim x As String = DGOption.Rows(e.RowIndex).Cells(0).Value
+            Dim label As String = DGOption.Rows(e.RowIndex).Cells(0).Value
             ' The text is converted once to Double here, and all range tests below use that
             ' number. The key filter lets through text such as "1.2.3" or ".", which is no number.
-            Dim y As Double
-            If Not Double.TryParse(e.FormattedValue, y) Then
+            Dim entered As Double
+            If Not Double.TryParse(e.FormattedValue, entered) Then
                 MessageBox.Show("Please enter a number", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 e.Cancel = True
                 Exit Sub
             End If
 
-            Dim c0, c1, c2, c3, c4, c5, c6, c7, c8, c9, c10, c11, c12, c13 As Integer
+            Dim runIn, raters, groups, clusterM, autoCorr, sigLevel, power, proportion, probability, incidence, typeErr, kappa, interval, correlation As Integer
 
             'At un-negative indicators
-            c0 = InStr(x, "Number of run-in periods, b")
+            runIn = InStr(label, "Number of run-in periods, b")
 
-            If c0 <> 0 Then
-                ' y is turned back into text for TryParse, so whole values pass and fractions
-                ' fail. "3" and "3.0" both become 3 and are accepted; 2.5 is rejected.
-                If Not (Integer.TryParse(y, Nothing)) Or y < 0 Then
+            If runIn <> 0 Then
+                ' The number is turned back into text for TryParse, so whole values pass and
+                ' fractions fail. "3" and "3.0" both become 3 and are accepted; 2.5 is rejected.
+                If Not (Integer.TryParse(entered, Nothing)) Or entered < 0 Then
                     MessageBox.Show("Please enter an integer that is at least 0", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                 End If
@@ -244,55 +241,55 @@ Public Class Table_SS
 
 
             'At 2+ indicators
-            c1 = InStr(x, "Number of raters per subject")
-            c2 = InStr(x, "Number of groups, g")
-            c3 = InStr(x, "Cluster size, m")
+            raters = InStr(label, "Number of raters per subject")
+            groups = InStr(label, "Number of groups, g")
+            clusterM = InStr(label, "Cluster size, m")
 
             ' These labels also contain "Number" or "Cluster size", so they meet the
             ' greater-than-0 integer rule further down as well. 1 passes that rule but fails here.
-            If c1 <> 0 Or c2 <> 0 Or c3 <> 0 Then
-                If Not (Integer.TryParse(y, Nothing)) Or y < 2 Then
+            If raters <> 0 Or groups <> 0 Or clusterM <> 0 Then
+                If Not (Integer.TryParse(entered, Nothing)) Or entered < 2 Then
                     MessageBox.Show("Please enter an integer that is at least 2", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                 End If
             End If
 
             'At auto-correlation indicators
-            c4 = InStr(x, "auto-correlation")
+            autoCorr = InStr(label, "auto-correlation")
             ' Closed range: 0 and 1 are both accepted for auto-correlation, unlike the open range
             ' below.
-            If c4 <> 0 And (y < 0 Or y > 1) Then
+            If autoCorr <> 0 And (entered < 0 Or entered > 1) Then
                 MessageBox.Show("Please enter a number between 0.0 and 1.0 inclusive.", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 e.Cancel = True
             End If
 
             'At Un-one indicators
-            c5 = InStr(x, "Significance level")
-            c6 = InStr(x, "Power")
+            sigLevel = InStr(label, "Significance level")
+            power = InStr(label, "Power")
             ' Math.Max of the two InStr positions is nonzero when either capitalization occurs.
-            c7 = Math.Max(InStr(x, "Proportion"), InStr(x, "proportion"))
-            c8 = Math.Max(InStr(x, "Probability"), InStr(x, "probability"))
-            c9 = Math.Max(InStr(x, "Incidence"), InStr(x, "incidence"))
-            c10 = InStr(x, "Type")
-            c11 = InStr(x, "Kappa")
-            c12 = InStr(x, "Interval")
-            c13 = Math.Max(InStr(x, "Correlation"), InStr(x, "correlation"))
-            Dim rate1 = Math.Max(InStr(x, "Rate"), InStr(x, "rate"))
-            Dim sens As Integer = Math.Max(InStr(x, "Sensitivity"), InStr(x, "sensitivity"))
-            Dim rel As Integer = Math.Max(InStr(x, "Reliability"), InStr(x, "reliability"))
-            Dim cv As Integer = InStr(x, "Coefficient of variation")
+            proportion = Math.Max(InStr(label, "Proportion"), InStr(label, "proportion"))
+            probability = Math.Max(InStr(label, "Probability"), InStr(label, "probability"))
+            incidence = Math.Max(InStr(label, "Incidence"), InStr(label, "incidence"))
+            typeErr = InStr(label, "Type")
+            kappa = InStr(label, "Kappa")
+            interval = InStr(label, "Interval")
+            correlation = Math.Max(InStr(label, "Correlation"), InStr(label, "correlation"))
+            Dim rate As Integer = Math.Max(InStr(label, "Rate"), InStr(label, "rate"))
+            Dim sens As Integer = Math.Max(InStr(label, "Sensitivity"), InStr(label, "sensitivity"))
+            Dim rel As Integer = Math.Max(InStr(label, "Reliability"), InStr(label, "reliability"))
+            Dim cv As Integer = InStr(label, "Coefficient of variation")
 
             ' "raters" contains "rate", so without this the raters-per-subject row would also be
             ' forced into the open 0 to 1 range and every integer of 2 or more would be refused.
-            If c1 <> 0 Then rate1 = 0
-            ' "auto-correlation" contains "correlation". Clearing c13 keeps such a row on the
-            ' closed 0 to 1 rule above, instead of also rejecting exactly 0 and 1 here.
-            If c4 <> 0 Then c13 = 0
+            If raters <> 0 Then rate = 0
+            ' "auto-correlation" contains "correlation". Clearing correlation keeps such a row on
+            ' the closed 0 to 1 rule above, instead of also rejecting exactly 0 and 1 here.
+            If autoCorr <> 0 Then correlation = 0
 
-            If (c5 + c6 + c7 + c8 + c9 + c10 + c11 + c12 + c13 + rate1 + sens + rel + cv) <> 0 Then
+            If (sigLevel + power + proportion + probability + incidence + typeErr + kappa + interval + correlation + rate + sens + rel + cv) <> 0 Then
                 ' Open interval: 0 and 1 themselves are refused, so power 1 or a proportion of 0
                 ' cannot be entered, while 0.999 is accepted.
-                If y <= 0 Or y >= 1 Then
+                If entered <= 0 Or entered >= 1 Then
                     MessageBox.Show("Please enter a number between 0.0 and 1.0.", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                 End If
@@ -300,29 +297,29 @@ Public Class Table_SS
 
 
             'At just-above-1 indicators 
-            Dim rr As Integer = Math.Max(InStr(x, "Ratio"), InStr(x, "ratio"))
-            Dim dm As Integer = InStr(x, "Difference in Means")
-            Dim sd As Integer = Math.Max(InStr(x, "Standard Deviation"), InStr(x, "Standard deviation"))
-            Dim t1Month As Integer = Math.Max(InStr(x, "Time"), InStr(x, "time"))
-            Dim duration As Integer = Math.Max(InStr(x, "Duration"), InStr(x, "duration"))
+            Dim rr As Integer = Math.Max(InStr(label, "Ratio"), InStr(label, "ratio"))
+            Dim dm As Integer = InStr(label, "Difference in Means")
+            Dim sd As Integer = Math.Max(InStr(label, "Standard Deviation"), InStr(label, "Standard deviation"))
+            Dim time As Integer = Math.Max(InStr(label, "Time"), InStr(label, "time"))
+            Dim duration As Integer = Math.Max(InStr(label, "Duration"), InStr(label, "duration"))
             ' Anything strictly positive is accepted here, with no upper bound.
-            If rr <> 0 Or dm <> 0 Or sd <> 0 Or t1Month <> 0 Or duration <> 0 Then
-                If y <= 0 Then
+            If rr <> 0 Or dm <> 0 Or sd <> 0 Or time <> 0 Or duration <> 0 Then
+                If entered <= 0 Then
                     MessageBox.Show("Please enter a value that is greater than 0", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                 End If
             End If
 
-            Dim odds As Integer = Math.Max(InStr(x, "Odds Ratio"), InStr(x, "Odds ratio"))
-            Dim hr As Integer = Math.Max(InStr(x, "Hazard Ratio"), InStr(x, "Hazard ratio"))
-            Dim rskR As Integer = Math.Max(InStr(x, "Risk Ratio"), InStr(x, "Risk ratio"))
+            Dim odds As Integer = Math.Max(InStr(label, "Odds Ratio"), InStr(label, "Odds ratio"))
+            Dim hr As Integer = Math.Max(InStr(label, "Hazard Ratio"), InStr(label, "Hazard ratio"))
+            Dim rskR As Integer = Math.Max(InStr(label, "Risk Ratio"), InStr(label, "Risk ratio"))
 
             ' These labels also contain "Ratio" or "ratio" and have already met the greater-than-0
             ' rule above, so a value of 0 shows both messages.
             If odds <> 0 Or hr <> 0 Or rskR <> 0 Then
                 ' 1 is refused because the message treats it as the null value; 0.8 and 1.25 are
                 ' both accepted.
-                If y <= 0 Or y = 1 Then
+                If entered <= 0 Or entered = 1 Then
                     MessageBox.Show("Please enter a ratio that is greater than 0 and not 1 (null value)", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                 End If
@@ -330,16 +327,16 @@ Public Class Table_SS
 
             'Others
 
-            Dim number As Integer = Math.Max(InStr(x, "Number"), InStr(x, "number"))
-            Dim cls As Integer = Math.Max(InStr(x, "Cluster Size"), InStr(x, "Cluster size"))
+            Dim number As Integer = Math.Max(InStr(label, "Number"), InStr(label, "number"))
+            Dim cls As Integer = Math.Max(InStr(label, "Cluster Size"), InStr(label, "Cluster size"))
 
             ' "Number of run-in periods, b" also contains "Number". Without this, its allowed
             ' value 0 would be rejected by the greater-than-0 rule below.
-            If c0 <> 0 Then number = 0
+            If runIn <> 0 Then number = 0
 
             If number <> 0 Or cls <> 0 Then
                 ' Same integer test as above: 12 passes, while 12.5 and 0 fail.
-                If Not (Integer.TryParse(y, Nothing)) Or y <= 0 Then
+                If Not (Integer.TryParse(entered, Nothing)) Or entered <= 0 Then
                     MessageBox.Show("Please enter an integer and greater than 0", "Invalid Input", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
                 End If
