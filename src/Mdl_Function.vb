@@ -54,59 +54,59 @@ Module Mdl_Function
     ''' </summary>
     Public Function Z(p As Double) As Single
         ' This function returns the z-score corresponding to the given cumulative probability p.
-        Dim d1 As Double, d2 As Double, d3 As Double, d4 As Double, d5 As Double, d6 As Double, d7 As Double
+        Dim zero As Double, one As Double, half As Double, split1 As Double, split2 As Double, const1 As Double, const2 As Double
         Dim Q As Double, r As Double
-        d1 = 0.0#
-        d2 = 1.0#
-        d3 = 0.5
-        d4 = 0.425
-        d5 = 5.0
-        d6 = 0.180625
-        d7 = 1.6
+        zero = 0.0#
+        one = 1.0#
+        half = 0.5
+        split1 = 0.425
+        split2 = 5.0
+        const1 = 0.180625
+        const2 = 1.6
         Dim a0 As Double = 3.38713287279637, a1 As Double = 133.141667891784, a2 As Double = 1971.59095030655, a3 As Double = 13731.6937655095, a4 As Double = 45921.9539315499
         Dim a5 As Double = 67265.7709270087, a6 As Double = 33430.5755835881, a7 As Double = 2509.08092873012
         Dim b1 As Double = 42.3133307016009, b2 As Double = 687.187007492058, b3 As Double = 5394.19602142475, b4 As Double = 21213.7943015866, b5 As Double = 39307.8958000927
         Dim b6 As Double = 28729.0857357219, b7 As Double = 5226.49527885285
         Dim C0 As Double = 1.42343711074968, C1 As Double = 4.63033784615655, C2 As Double = 5.76949722146069, C3 As Double = 3.6478483247632, C4 As Double = 1.27045825245237
         Dim C5 As Double = 0.241780725177451, C6 As Double = 0.0227238449892692, C7 As Double = 0.000774545014278341
-        Dim d0 As Double = 2.05319162663776, d1b As Double = 1.6763848301838, d2b As Double = 0.6897673349851, d3b As Double = 0.14810397642748, d4b As Double = 0.0151986665636165, d5b As Double = 0.000547593808499535, d6b As Double = 0.00000000105075007164442
+        Dim d0 As Double = 2.05319162663776, d1 As Double = 1.6763848301838, d2 As Double = 0.6897673349851, d3 As Double = 0.14810397642748, d4 As Double = 0.0151986665636165, d5 As Double = 0.000547593808499535, d6 As Double = 0.00000000105075007164442
         Dim e0 As Double = 6.6579046435011, e1 As Double = 5.46378491116411, e2 As Double = 1.78482653991729, e3 As Double = 0.296560571828505, e4 As Double = 0.0265321895265761, e5 As Double = 0.00124266094738808
         Dim e6 As Double = 0.0000271155556874349, e7 As Double = 0.000000201033439929229
         Dim f0 As Double = 0.599832206555888, f1 As Double = 0.136929880922736, f2 As Double = 0.0148753612908506, f3 As Double = 0.000786869131145613, f4 As Double = 0.0000184631831751005, f5 As Double = 0.000000142151175831645, f6 As Double = 0.00000000000000204426310338994
         ' Q is p centred on 0.5; |Q| <= 0.425 uses one rational fit in r = 0.425² - Q², and the
         ' tails use r = sqrt(-ln(min(p, 1 - p))) split at r = 5.
-        Q = p - d3
+        Q = p - half
 
-        If (Math.Abs(Q) <= d4) Then
-            r = d6 - Q * Q
-            Z = Q * (((((((a7 * r + a6) * r + a5) * r + a4) * r + a3) * r + a2) * r + a1) * r + a0) / (((((((b7 * r + b6) * r + b5) * r + b4) * r + b3) * r + b2) * r + b1) * r + d2)
+        If (Math.Abs(Q) <= split1) Then
+            r = const1 - Q * Q
+            Z = Q * (((((((a7 * r + a6) * r + a5) * r + a4) * r + a3) * r + a2) * r + a1) * r + a0) / (((((((b7 * r + b6) * r + b5) * r + b4) * r + b3) * r + b2) * r + b1) * r + one)
         Else
-            If Q < d1 Then
+            If Q < zero Then
                 r = p
             Else
-                r = d2 - p
+                r = one - p
             End If
 
             ' A p at or beyond 0 or 1 leaves r <= 0 and returns 0, so p must lie strictly inside
             ' (0, 1) to get a tail value.
-            If r <= d1 Then
-                Z = d1
+            If r <= zero Then
+                Z = zero
             Else
                 ' For p = 0.975, Q = 0.475 is past the central range and r = sqrt(-ln 0.025) ≈
                 ' 1.921, so the r <= 5 fit applies and gives about 1.96.
                 r = Math.Sqrt(-Math.Log(r))
-                If r <= d5 Then
-                    r = r - d7
+                If r <= split2 Then
+                    r = r - const2
 
-                    Z = (((((((C7 * r + C6) * r + C5) * r + C4) * r + C3) * r + C2) * r + C1) * r + C0) / (((((((d6b * r + d5b) * r + d4b) * r + d3b) * r + d2b) * r + d1b) * r + d0) * r + d2)
+                    Z = (((((((C7 * r + C6) * r + C5) * r + C4) * r + C3) * r + C2) * r + C1) * r + C0) / (((((((d6 * r + d5) * r + d4) * r + d3) * r + d2) * r + d1) * r + d0) * r + one)
                 Else
-                    r = r - d5
+                    r = r - split2
 
-                    Z = (((((((e7 * r + e6) * r + e5) * r + e4) * r + e3) * r + e2) * r + e1) * r + e0) / (((((((f6 * r + f5) * r + f4) * r + f3) * r + f2) * r + f1) * r + f0) * r + d2)
+                    Z = (((((((e7 * r + e6) * r + e5) * r + e4) * r + e3) * r + e2) * r + e1) * r + e0) / (((((((f6 * r + f5) * r + f4) * r + f3) * r + f2) * r + f1) * r + f0) * r + one)
                 End If
 
                 ' The fits give the size of the upper tail; the lower tail is its mirror image.
-                If Q < d1 Then
+                If Q < zero Then
                     Z = -Z
                 End If
             End If
@@ -219,8 +219,6 @@ Module Mdl_Function
         ' This function returns the unnormalized combination probability at R.
         ' 1 <= r <= n - 1
         Dim BC As Double
-
-        Dim Combine As Double
         Dim dbl_gamL1 As Double
         Dim dbl_gamL2 As Double
         Dim dbl_gamL3 As Double
@@ -257,8 +255,7 @@ Module Mdl_Function
         Else
             BC = 0.0#
         End If
-        Combine = BC
-        Return Combine
+        Return BC
     End Function
 
     ''' <summary>
@@ -298,35 +295,29 @@ Module Mdl_Function
     ''' for dblX a little above 171.
     ''' </summary>
     Public Function GammaC(dblX As Double) As Double
-        Dim gamma As Double
-        Dim dbl_gammaL As Double
-        dbl_gammaL = Gammaln(dblX)
-        gamma = Math.Exp(dbl_gammaL)
-        Return gamma
+        Return Math.Exp(Gammaln(dblX))
     End Function
 
     ''' <summary>
     ''' Returns ln B(A, B) as a sum of Gammaln values, so it stays finite where Γ itself overflows.
     ''' </summary>
     Private Function betaC(A As Double, B As Double) As Double
-        Dim dbl_beta As Double
-        dbl_beta = Gammaln(A) + Gammaln(B) - Gammaln(A + B)
-        Return dbl_beta
+        Return Gammaln(A) + Gammaln(B) - Gammaln(A + B)
     End Function
 
     ''' <summary>
     ''' Regularised incomplete beta ratio I_X(p, q), with beta passed in as ln B(p, q); X must lie
     ''' strictly between 0 and 1 for the logs taken at the end.
     ''' </summary>
-    Private Function betain(X As Double, p As Double, q As Double, beta As Double) As Object
+    Private Function betain(X As Double, p As Double, q As Double, beta As Double) As Double
         Dim af, psq, cx, I, terml, kompl, rx, Y, term As Double
-        Dim lverteiler As Integer = 1
+        Dim one As Integer = 1
         Dim EPS As Single = 0.000000000000001
         Dim bm_flip As Boolean
 
         betain = X
         psq = p + q
-        cx = lverteiler - X
+        cx = one - X
         ' When p <= (p + q)·X the series runs on 1 - X with p and q swapped, and the result is
         ' subtracted from 1 at the end, using I_X(p, q) = 1 - I_(1-X)(q, p).
         If (p > psq * X) Then
@@ -341,9 +332,9 @@ Module Mdl_Function
             af = p
             bm_flip = True
         End If
-        term = lverteiler
-        I = lverteiler
-        betain = lverteiler
+        term = one
+        I = one
+        betain = one
         kompl = af + cx * psq
         Dim ratio As Double
         ratio = (rx / cx)
@@ -358,16 +349,16 @@ Module Mdl_Function
         betain = betain + term
         terml = Math.Abs(term)
         If (terml <= EPS And terml <= EPS * betain) Then GoTo 150
-        I = I + lverteiler
+        I = I + one
         kompl = kompl - 1
         If (kompl >= 0) Then GoTo 110
 
         terml = psq
-        psq = psq + lverteiler
+        psq = psq + one
         GoTo 120
-150:    betain = betain * Math.Exp(Y * Math.Log(rx) + (af - lverteiler) * Math.Log(cx) - beta) / Y
+150:    betain = betain * Math.Exp(Y * Math.Log(rx) + (af - one) * Math.Log(cx) - beta) / Y
         If (bm_flip) Then
-            betain = lverteiler - betain
+            betain = one - betain
         End If
     End Function
 
@@ -375,10 +366,7 @@ Module Mdl_Function
     ''' Returns I_RU(alpha, beta), the regularised incomplete beta at RU.
     ''' </summary>
     Public Function beta_fun(RU As Double, alpha As Double, beta As Double) As Double
-        Dim ln_bet As Double
-        ln_bet = betaC(alpha, beta)
-        beta_fun = betain(RU, alpha, beta, ln_bet)
-        Return beta_fun
+        Return betain(RU, alpha, beta, betaC(alpha, beta))
     End Function
 
     ''' <summary>
@@ -752,9 +740,7 @@ Module Mdl_Function
     ''' Standard normal CDF, (1 + erf(t/√2))/2; GAUSS(1.96) ≈ 0.975.
     ''' </summary>
     Public Function GAUSS(t As Double) As Double
-        Dim Gau As Double
-        Gau = (1 + DERF(t / Math.Sqrt(2.0#))) / 2.0#
-        GAUSS = Gau
+        GAUSS = (1 + DERF(t / Math.Sqrt(2.0#))) / 2.0#
 
     End Function
     ''' <summary>
@@ -785,7 +771,6 @@ Module Mdl_Function
         Dim asq As Double
         Dim wh As Double
         Dim JI As Integer
-        Dim gauss_bvn As Double
         w2PI = 2.0# * Math.PI
         Bivar = 0.0#
 
@@ -947,9 +932,8 @@ Module Mdl_Function
         If (Not (Bivar - 1.0# <= 0.0#)) Then
             Bivar = 1.0#
         End If
-        gauss_bvn = Bivar
 
-111:    Return gauss_bvn
+        Return Bivar
 
     End Function
 
@@ -958,23 +942,23 @@ Module Mdl_Function
     ''' gives p ≈ 0.975, q ≈ 0.025 and PDF ≈ 0.0584.
     ''' </summary>
     Public Sub NORMP(Z As Double, ByRef p As Double, ByRef q As Double, ByRef PDF As Double)
-        Dim p0 As Object = 220.206867912376
-        Dim p1 As Object = 221.213596169931
-        Dim p2 As Object = 112.079291497871
-        Dim p3 As Object = 33.912866078383
-        Dim p4 As Object = 6.37396220353165
-        Dim p5 As Object = 0.700383064443688
-        Dim p6 As Object = 0.0352624965998911
-        Dim q0 As Object = 440.413735824752
-        Dim q1 As Object = 793.826512519948
-        Dim q2 As Object = 637.333633378831
-        Dim q3 As Object = 296.564248779674
-        Dim q4 As Object = 86.7807322029461
-        Dim q5 As Object = 16.064177579207
-        Dim q6 As Object = 1.75566716318264
-        Dim q7 As Object = 0.0883883476483184
-        Dim cutoff As Object = 7.071
-        Dim root2pi As Object = 2.506628274631
+        Dim p0 As Double = 220.206867912376
+        Dim p1 As Double = 221.213596169931
+        Dim p2 As Double = 112.079291497871
+        Dim p3 As Double = 33.912866078383
+        Dim p4 As Double = 6.37396220353165
+        Dim p5 As Double = 0.700383064443688
+        Dim p6 As Double = 0.0352624965998911
+        Dim q0 As Double = 440.413735824752
+        Dim q1 As Double = 793.826512519948
+        Dim q2 As Double = 637.333633378831
+        Dim q3 As Double = 296.564248779674
+        Dim q4 As Double = 86.7807322029461
+        Dim q5 As Double = 16.064177579207
+        Dim q6 As Double = 1.75566716318264
+        Dim q7 As Double = 0.0883883476483184
+        Dim cutoff As Double = 7.071
+        Dim root2pi As Double = 2.506628274631
         Dim exp As Double
         Dim X As Double
 
@@ -1173,10 +1157,7 @@ Module Mdl_Function
     ''' </summary>
     Public Function DERF(X As Double) As Double
         Dim Fe As Double
-        Dim JI As Integer
-
-        JI = 0
-        CALERF(X, Fe, JI)
+        CALERF(X, Fe, 0)
         DERF = Fe
     End Function
 
