@@ -46,7 +46,7 @@ Partial Public Class MDI_SS
         End If
     End Sub
     'Exit from the form : Declare: ExitToolStripMenuItem_Click 
-    Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         'Closing the application 
         Me.Close()
     End Sub
@@ -521,8 +521,8 @@ Partial Public Class MDI_SS
     Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         ' ShowDialog makes the About box modal, so the main window ignores input until it is
         ' closed.
-        Dim g As New AboutForm
-        g.ShowDialog()
+        Dim dlg As New AboutForm
+        dlg.ShowDialog()
     End Sub
 
     ''' <summary>
@@ -534,16 +534,15 @@ Partial Public Class MDI_SS
     End Sub
 
     Private Sub ProportionalOddsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProportionalOddsToolStripMenuItem.Click
-        Dim g As New DialogOrdinal
-        g.Text = "Ordered Categorical Outcomes - Proportional Odds"
+        Dim dlg As New DialogOrdinal
+        dlg.Text = "Ordered Categorical Outcomes - Proportional Odds"
         ' Maximum must be set before ShowDialog so the spinner limits the proportional-odds count
         ' to 7 categories.
-        g.NUD_CatGrps.Maximum = 7
-        Dim res As DialogResult = g.ShowDialog()
-        If res = DialogResult.OK Then
+        dlg.NUD_CatGrps.Maximum = 7
+        If dlg.ShowDialog() = DialogResult.OK Then
             ' Convert.ToInt32 rounds the spinner's Decimal value to the nearest whole number
             ' before it is matched against the counts below.
-            Dim NumCats As Integer = Convert.ToInt32(g.NUD_CatGrps.Value)
+            Dim NumCats As Integer = Convert.ToInt32(dlg.NUD_CatGrps.Value)
             ' Only counts of 3 to 7 open a calculation; any other value, and a cancelled dialog,
             ' leave the window unchanged.
             If NumCats = 3 Then Show_P3Choices(423)
@@ -555,14 +554,13 @@ Partial Public Class MDI_SS
     End Sub
 
     Private Sub NonproportionalOddsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NonproportionalOddsToolStripMenuItem.Click
-        Dim g As New DialogOrdinal
-        g.Text = "Ordered Categorical Outcomes - Non-proportional Odds"
+        Dim dlg As New DialogOrdinal
+        dlg.Text = "Ordered Categorical Outcomes - Non-proportional Odds"
         ' The non-proportional-odds dialog caps the count lower, at 5, and the cap is set before
         ' the dialog is shown.
-        g.NUD_CatGrps.Maximum = 5
-        Dim res As DialogResult = g.ShowDialog()
-        If res = DialogResult.OK Then
-            Dim NumCats As Integer = Convert.ToInt32(g.NUD_CatGrps.Value)
+        dlg.NUD_CatGrps.Maximum = 5
+        If dlg.ShowDialog() = DialogResult.OK Then
+            Dim NumCats As Integer = Convert.ToInt32(dlg.NUD_CatGrps.Value)
             ' Each count maps to its own code, so adding a category count means adding both a
             ' branch here and a raised Maximum above.
             If NumCats = 3 Then Show_P3Choices(433)
