@@ -59,8 +59,6 @@ Module Mdl_CaseMorgan
 
         A3 = Vp0
         B3 = Vp1
-        Dim c2_0 As Double = Vc2_0
-        Dim c2_1 As Double = Vc2_1
 
         sti = Vsti
         da = Vda
@@ -71,7 +69,7 @@ Module Mdl_CaseMorgan
 
         Dim eps As Double = 0.0000001
 
-        Zdum = cm_BMIN(c2_0, c2_1, eps)
+        Zdum = cm_BMIN(Vc2_0, Vc2_1, eps)
     End Sub
     Public Sub SS_Results(ByVal ss_bino As Long, ByRef cutoff_1 As Double, ByRef cutoff_2 As Double,
                           ByRef ss1 As Long, ByRef ss_all As Long)

@@ -56,7 +56,7 @@ Module Mdl_Continuous
     ''' </summary>
     Public Sub TwoSample_MWTest_NT(alpha As Single, beta As Single, pSup As Single, ratio As Single,
         nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef nTotal As Long)
-        Dim zs As Double = CDbl(Z(1.0# - alpha / nSided)) + CDbl(Z(1.0# - beta))
+        Dim zs As Double = CDbl(Z(1.0# - alpha / nSided)) + Z(1.0# - beta)
         n1 = Math.Ceiling((1.0# + ratio) * zs * zs / (12.0# * ratio * (CDbl(pSup) - 0.5) ^ 2))
         AdjustMandN(ratio, n1, n2, nTotal)
     End Sub
@@ -69,8 +69,8 @@ Module Mdl_Continuous
         nSided As Integer, ByRef puS As Long, ByRef puT As Long, ByRef puTotal As Long)
         Dim phi As Double = ratio, lS As Double = rateS, lT As Double = rateT
         Dim lBar As Double = (lS + phi * lT) / (1.0# + phi)
-        Dim num As Double = CDbl(Z(1.0# - alpha / nSided)) * Math.Sqrt(lBar * (1.0# + 1.0# / phi)) +
-                            CDbl(Z(1.0# - beta)) * Math.Sqrt(lS + lT / phi)
+        Dim num As Double = Z(1.0# - alpha / nSided) * Math.Sqrt(lBar * (1.0# + 1.0# / phi)) +
+                            Z(1.0# - beta) * Math.Sqrt(lS + lT / phi)
         puS = Math.Ceiling(num * num / (lT - lS) ^ 2)
         AdjustMandN(ratio, puS, puT, puTotal)
     End Sub
@@ -107,7 +107,7 @@ Module Mdl_Continuous
     Public Function PMS_BkGrd(alpha As Single, beta As Single, lambdaBack As Single, epsPlan As Single,
         nSided As Integer) As Long
         Dim lam As Double = lambdaBack, eps As Double = epsPlan
-        Dim num As Double = CDbl(Z(1.0# - alpha / nSided)) * Math.Sqrt(lam) + CDbl(Z(1.0# - beta)) * Math.Sqrt(lam + eps)
+        Dim num As Double = Z(1.0# - alpha / nSided) * Math.Sqrt(lam) + Z(1.0# - beta) * Math.Sqrt(lam + eps)
         Return Math.Ceiling(num * num / (eps * eps))
     End Function
 
@@ -130,7 +130,7 @@ Module Mdl_Continuous
         Dim p1 As Double = p0 + eps
         ' Probability that a case-control pair is discordant.
         Dim pd As Double = p1 * (1.0# - p0) + p0 * (1.0# - p1)
-        Dim num As Double = CDbl(Z(1.0# - alpha / nSided)) * Math.Sqrt(pd) + CDbl(Z(1.0# - beta)) * Math.Sqrt(pd - eps * eps)
+        Dim num As Double = Z(1.0# - alpha / nSided) * Math.Sqrt(pd) + Z(1.0# - beta) * Math.Sqrt(pd - eps * eps)
         nCases = Math.Ceiling(num * num / (eps * eps) * (1.0# + m) / (2.0# * m))
         AdjustMandN(m, nCases, nControls, nTotal)
     End Sub
@@ -142,7 +142,7 @@ Module Mdl_Continuous
     Private Function TSearch(alpha As Single, beta As Single, nSided As Integer, scale As Double,
         df As Func(Of Double, Double)) As Long
         Dim pA As Double = 1.0# - alpha / nSided, pB As Double = 1.0# - beta
-        Dim n As Long = Math.Max(2.0#, Math.Ceiling(scale * (CDbl(Z(pA)) + CDbl(Z(pB))) ^ 2))
+        Dim n As Long = Math.Max(2.0#, Math.Ceiling(scale * (CDbl(Z(pA)) + Z(pB)) ^ 2))
         Do
             Dim nu As Double = Math.Max(1.0#, df(n))
             If n >= scale * (TInv(pA, nu) + TInv(pB, nu)) ^ 2 Then Return n

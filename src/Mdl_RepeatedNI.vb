@@ -34,7 +34,7 @@ Module Mdl_RepeatedNI
     Public Sub Post_Rweight(ByVal alpha As Single, ByVal beta As Single, ByVal meanDiff As Single,
         ByVal sd As Single, ByVal rWeight As Single, ByVal ratio As Single, ByVal nSided As Integer, ByRef n1 As Long,
         ByRef n2 As Long, ByRef NT As Long)
-        Dim k As Double = (CDbl(Z(1 - CDbl(alpha) / nSided)) + CDbl(Z(1 - CDbl(beta)))) ^ 2
+        Dim k As Double = (CDbl(Z(1 - CDbl(alpha) / nSided)) + Z(1 - CDbl(beta))) ^ 2
         Dim nS As Double = (1 + CDbl(ratio)) / ratio * k * CDbl(sd) ^ 2 * rWeight / CDbl(meanDiff) ^ 2
         n1 = CLng(Math.Ceiling(nS))
         Call AdjustMandN(ratio, n1, n2, NT)
@@ -58,7 +58,7 @@ Module Mdl_RepeatedNI
     ''' </summary>
     Public Sub NI_Diff2Means_Independent(ByVal alpha As Single, ByVal beta As Single, ByVal stdDiff As Single,
         ByVal stdLimit As Single, ByVal ratio As Single, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + CDbl(Z(1 - CDbl(beta)))) ^ 2
+        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + Z(1 - CDbl(beta))) ^ 2
         n1 = CLng(Math.Ceiling((1 + CDbl(ratio)) / ratio * k / (CDbl(stdLimit) - Math.Abs(CDbl(stdDiff))) ^ 2))
         Call AdjustMandN(ratio, n1, n2, NT)
     End Sub
@@ -70,7 +70,7 @@ Module Mdl_RepeatedNI
     ''' </summary>
     Public Sub NI_Diff2Means_Matched(ByVal alpha As Single, ByVal beta As Single, ByVal stdDiff As Single,
         ByVal stdLimit As Single, ByRef NT As Long)
-        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + CDbl(Z(1 - CDbl(beta)))) ^ 2
+        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + Z(1 - CDbl(beta))) ^ 2
         NT = CLng(Math.Ceiling(k / (CDbl(stdLimit) - Math.Abs(CDbl(stdDiff))) ^ 2))
     End Sub
 
@@ -82,7 +82,7 @@ Module Mdl_RepeatedNI
     Public Sub NI_Diff2Ps_Independent(ByVal alpha As Single, ByVal beta As Single, ByVal piS As Single,
         ByVal piT As Single, ByVal eta As Single, ByVal ratio As Single, ByRef n1 As Long, ByRef n2 As Long,
         ByRef NT As Long)
-        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + CDbl(Z(1 - CDbl(beta)))) ^ 2
+        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + Z(1 - CDbl(beta))) ^ 2
         Dim pS As Double = piS, pT As Double = piT
         Dim v As Double = pS * (1 - pS) + pT * (1 - pT) / ratio
         n1 = CLng(Math.Ceiling(k * v / (CDbl(eta) - Math.Abs(pS - pT)) ^ 2))
@@ -96,7 +96,7 @@ Module Mdl_RepeatedNI
     ''' </summary>
     Public Sub NI_Diff2Ps_Matched(ByVal alpha As Single, ByVal beta As Single, ByVal piS As Single,
         ByVal piT As Single, ByVal pi11 As Single, ByVal eta As Single, ByRef NT As Long)
-        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + CDbl(Z(1 - CDbl(beta)))) ^ 2
+        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + Z(1 - CDbl(beta))) ^ 2
         ' Discordant cells: pi10 standard positive and test negative, pi01 the reverse.
         Dim p10 As Double = CDbl(piS) - pi11, p01 As Double = CDbl(piT) - pi11
         Dim v As Double = p10 + p01 - (p01 - p10) ^ 2
@@ -112,7 +112,7 @@ Module Mdl_RepeatedNI
     Public Sub NI_HR(ByVal alpha As Single, ByVal beta As Single, ByVal hr0 As Single, ByVal hr1 As Single,
         ByVal lambdaS As Single, ByVal accrual As Single, ByVal followUp As Single, ByVal censRate As Single,
         ByVal ratio As Single, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + CDbl(Z(1 - CDbl(beta)))) ^ 2
+        Dim k As Double = (CDbl(Z(1 - CDbl(alpha))) + Z(1 - CDbl(beta))) ^ 2
         Dim phi As Double = ratio
         Dim events As Double = (1 + phi) ^ 2 / phi * k / (Math.Log(hr0) - Math.Log(hr1)) ^ 2
         Dim pBar As Double = (EventProb(lambdaS, accrual, followUp, censRate) +
