@@ -489,11 +489,11 @@ Public Class Table_SS
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(OnePKnown(alpha, beta, p1, p2, nSided))
 
             Case 41
-                Dim ordA, ordB As Single
+                Dim orPlan, gam As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                ordB = DGOption.Rows.Item(3).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                gam = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -501,20 +501,20 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_Gamma(alpha, beta, ordA, ordB, ratio, nSided, n1, n2, NT)
+                Call Ordinal_Gamma(alpha, beta, orPlan, gam, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(NT)
 
             Case 423
-                Dim ordA, cat1, cat2, cat3 As Single
+                Dim orPlan, piS1, piS2, piS3 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(5).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -522,21 +522,21 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_POdds3(alpha, beta, ordA, cat1, cat2, cat3, ratio, nSided, n1, n2, NT)
+                Call Ordinal_POdds3(alpha, beta, orPlan, piS1, piS2, piS3, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(NT)
 
             Case 424
-                Dim ordA, cat1, cat2, cat3, cat4 As Single
+                Dim orPlan, piS1, piS2, piS3, piS4 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                cat4 = DGOption.Rows.Item(6).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piS4 = DGOption.Rows.Item(6).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(7).Cells(gCol).Value
                 If DGOption.Rows.Item(8).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -544,22 +544,22 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_POdds4(alpha, beta, ordA, cat1, cat2, cat3, cat4, ratio, nSided, n1, n2, NT)
+                Call Ordinal_POdds4(alpha, beta, orPlan, piS1, piS2, piS3, piS4, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(NT)
 
             Case 425
-                Dim ordA, cat1, cat2, cat3, cat4, cat5 As Single
+                Dim orPlan, piS1, piS2, piS3, piS4, piS5 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                cat4 = DGOption.Rows.Item(6).Cells(gCol).Value
-                cat5 = DGOption.Rows.Item(7).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piS4 = DGOption.Rows.Item(6).Cells(gCol).Value
+                piS5 = DGOption.Rows.Item(7).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(8).Cells(gCol).Value
                 If DGOption.Rows.Item(9).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -567,23 +567,23 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_POdds5(alpha, beta, ordA, cat1, cat2, cat3, cat4, cat5, ratio, nSided, n1, n2, NT)
+                Call Ordinal_POdds5(alpha, beta, orPlan, piS1, piS2, piS3, piS4, piS5, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(NT)
 
             Case 426
-                Dim ordA, cat1, cat2, cat3, cat4, cat5, cat6 As Single
+                Dim orPlan, piS1, piS2, piS3, piS4, piS5, piS6 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                cat4 = DGOption.Rows.Item(6).Cells(gCol).Value
-                cat5 = DGOption.Rows.Item(7).Cells(gCol).Value
-                cat6 = DGOption.Rows.Item(8).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piS4 = DGOption.Rows.Item(6).Cells(gCol).Value
+                piS5 = DGOption.Rows.Item(7).Cells(gCol).Value
+                piS6 = DGOption.Rows.Item(8).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(9).Cells(gCol).Value
                 If DGOption.Rows.Item(10).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -591,24 +591,24 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_POdds6(alpha, beta, ordA, cat1, cat2, cat3, cat4, cat5, cat6, ratio, nSided, n1, n2, NT)
+                Call Ordinal_POdds6(alpha, beta, orPlan, piS1, piS2, piS3, piS4, piS5, piS6, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(14).Cells(gCol).Value = CStr(NT)
 
             Case 427
-                Dim ordA, cat1, cat2, cat3, cat4, cat5, cat6, cat7 As Single
+                Dim orPlan, piS1, piS2, piS3, piS4, piS5, piS6, piS7 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                cat4 = DGOption.Rows.Item(6).Cells(gCol).Value
-                cat5 = DGOption.Rows.Item(7).Cells(gCol).Value
-                cat6 = DGOption.Rows.Item(8).Cells(gCol).Value
-                cat7 = DGOption.Rows.Item(9).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piS4 = DGOption.Rows.Item(6).Cells(gCol).Value
+                piS5 = DGOption.Rows.Item(7).Cells(gCol).Value
+                piS6 = DGOption.Rows.Item(8).Cells(gCol).Value
+                piS7 = DGOption.Rows.Item(9).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(10).Cells(gCol).Value
                 If DGOption.Rows.Item(11).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -616,22 +616,22 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_POdds7(alpha, beta, ordA, cat1, cat2, cat3, cat4, cat5, cat6, cat7, ratio, nSided, n1, n2, NT)
+                Call Ordinal_POdds7(alpha, beta, orPlan, piS1, piS2, piS3, piS4, piS5, piS6, piS7, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(14).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(15).Cells(gCol).Value = CStr(NT)
 
             Case 433
-                Dim cat1, cat2, cat3, ctl1, ctl2, ctl3 As Single
+                Dim piS1, piS2, piS3, piT1, piT2, piT3 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                cat1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(4).Cells(gCol).Value
-                ctl1 = DGOption.Rows.Item(5).Cells(gCol).Value
-                ctl2 = DGOption.Rows.Item(6).Cells(gCol).Value
-                ctl3 = DGOption.Rows.Item(7).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piT1 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piT2 = DGOption.Rows.Item(6).Cells(gCol).Value
+                piT3 = DGOption.Rows.Item(7).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(8).Cells(gCol).Value
                 If DGOption.Rows.Item(9).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -639,24 +639,24 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_NP_Odds3(alpha, beta, cat1, cat2, cat3, ctl1, ctl2, ctl3, ratio, nSided, n1, n2, NT)
+                Call Ordinal_NP_Odds3(alpha, beta, piS1, piS2, piS3, piT1, piT2, piT3, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(NT)
 
             Case 434
-                Dim cat1, cat2, cat3, cat4, ctl1, ctl2, ctl3, ctl4 As Single
+                Dim piS1, piS2, piS3, piS4, piT1, piT2, piT3, piT4 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                cat1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat4 = DGOption.Rows.Item(5).Cells(gCol).Value
-                ctl1 = DGOption.Rows.Item(6).Cells(gCol).Value
-                ctl2 = DGOption.Rows.Item(7).Cells(gCol).Value
-                ctl3 = DGOption.Rows.Item(8).Cells(gCol).Value
-                ctl4 = DGOption.Rows.Item(9).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS4 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piT1 = DGOption.Rows.Item(6).Cells(gCol).Value
+                piT2 = DGOption.Rows.Item(7).Cells(gCol).Value
+                piT3 = DGOption.Rows.Item(8).Cells(gCol).Value
+                piT4 = DGOption.Rows.Item(9).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(10).Cells(gCol).Value
                 If DGOption.Rows.Item(11).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -664,26 +664,26 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_NP_Odds4(alpha, beta, cat1, cat2, cat3, cat4, ctl1, ctl2, ctl3, ctl4, ratio, nSided, n1, n2, NT)
+                Call Ordinal_NP_Odds4(alpha, beta, piS1, piS2, piS3, piS4, piT1, piT2, piT3, piT4, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(14).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(15).Cells(gCol).Value = CStr(NT)
 
             Case 435
-                Dim cat1, cat2, cat3, cat4, cat5, ctl1, ctl2, ctl3, ctl4, ctl5 As Single
+                Dim piS1, piS2, piS3, piS4, piS5, piT1, piT2, piT3, piT4, piT5 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                cat1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                cat2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                cat3 = DGOption.Rows.Item(4).Cells(gCol).Value
-                cat4 = DGOption.Rows.Item(5).Cells(gCol).Value
-                cat5 = DGOption.Rows.Item(6).Cells(gCol).Value
-                ctl1 = DGOption.Rows.Item(7).Cells(gCol).Value
-                ctl2 = DGOption.Rows.Item(8).Cells(gCol).Value
-                ctl3 = DGOption.Rows.Item(9).Cells(gCol).Value
-                ctl4 = DGOption.Rows.Item(10).Cells(gCol).Value
-                ctl5 = DGOption.Rows.Item(11).Cells(gCol).Value
+                piS1 = DGOption.Rows.Item(2).Cells(gCol).Value
+                piS2 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piS3 = DGOption.Rows.Item(4).Cells(gCol).Value
+                piS4 = DGOption.Rows.Item(5).Cells(gCol).Value
+                piS5 = DGOption.Rows.Item(6).Cells(gCol).Value
+                piT1 = DGOption.Rows.Item(7).Cells(gCol).Value
+                piT2 = DGOption.Rows.Item(8).Cells(gCol).Value
+                piT3 = DGOption.Rows.Item(9).Cells(gCol).Value
+                piT4 = DGOption.Rows.Item(10).Cells(gCol).Value
+                piT5 = DGOption.Rows.Item(11).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(12).Cells(gCol).Value
                 If DGOption.Rows.Item(13).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -691,7 +691,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Ordinal_NP_Odds5(alpha, beta, cat1, cat2, cat3, cat4, cat5, ctl1, ctl2, ctl3, ctl4, ctl5, ratio, nSided, n1, n2, NT)
+                Call Ordinal_NP_Odds5(alpha, beta, piS1, piS2, piS3, piS4, piS5, piT1, piT2, piT3, piT4, piT5, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(15).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(16).Cells(gCol).Value = CStr(n2)
@@ -717,12 +717,12 @@ Public Class Table_SS
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(NT)
 
             Case 52
-                Dim meanDiff, sd1, sd2 As Single
+                Dim meanDiff, sdS, tau As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
-                sd1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                sd2 = DGOption.Rows.Item(4).Cells(gCol).Value
+                sdS = DGOption.Rows.Item(3).Cells(gCol).Value
+                tau = DGOption.Rows.Item(4).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(5).Cells(gCol).Value
                 If DGOption.Rows.Item(6).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -730,7 +730,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call TwoSample_tTest_uEV(alpha, beta, meanDiff, sd1, sd2, ratio, nSided, n1, n2, NT)
+                Call TwoSample_tTest_uEV(alpha, beta, meanDiff, sdS, tau, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n2)
@@ -788,12 +788,12 @@ Public Class Table_SS
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(NT)
 
             Case 61
-                Dim rate1, rate2 As Single
+                Dim rateS, rateT As Single
                 Dim nP1, nP2, nPT As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                rate1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                rate2 = DGOption.Rows.Item(3).Cells(gCol).Value
+                rateS = DGOption.Rows.Item(2).Cells(gCol).Value
+                rateT = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -801,18 +801,18 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Pois(alpha, beta, rate1, rate2, ratio, nSided, nP1, nP2, nPT)
+                Call Pois(alpha, beta, rateS, rateT, ratio, nSided, nP1, nP2, nPT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nP1)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nP2)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(nPT)
 
             Case 611
-                Dim rate1, rateRatio As Single
+                Dim rateS, rateRatio As Single
                 Dim nP1, nP2, nPT As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                rate1 = DGOption.Rows.Item(2).Cells(gCol).Value
+                rateS = DGOption.Rows.Item(2).Cells(gCol).Value
                 rateRatio = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
@@ -821,75 +821,75 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Pois_RR(alpha, beta, rate1, rateRatio, ratio, nSided, nP1, nP2, nPT)
+                Call Pois_RR(alpha, beta, rateS, rateRatio, ratio, nSided, nP1, nP2, nPT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nP1)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nP2)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(nPT)
 
             Case 65
-                Dim pmsRate, pmsPower As Single
-                Dim nGroups As Integer
-                ' Row 0 is read as pmsRate, row 1 as nGroups and row 2 as power; there is no
+                Dim lambda, power As Single
+                Dim nReact As Integer
+                ' Row 0 is read as lambda, row 1 as nReact and row 2 as power; there is no
                 ' significance-level row.
-                pmsRate = DGOption.Rows.Item(0).Cells(gCol).Value
-                nGroups = DGOption.Rows.Item(1).Cells(gCol).Value
-                pmsPower = DGOption.Rows.Item(2).Cells(gCol).Value
-                beta = 1 - pmsPower
+                lambda = DGOption.Rows.Item(0).Cells(gCol).Value
+                nReact = DGOption.Rows.Item(1).Cells(gCol).Value
+                power = DGOption.Rows.Item(2).Cells(gCol).Value
+                beta = 1 - power
 
-                NT = PMS_NoBkgrd(nGroups, pmsRate, beta)
+                NT = PMS_NoBkgrd(nReact, lambda, beta)
 
                 DGOption.Rows.Item(4).Cells(gCol).Value = CStr(NT)
 
             Case 66
-                Dim bk1, bk2 As Single
+                Dim lambdaBack, epsPlan As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                bk1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                bk2 = DGOption.Rows.Item(3).Cells(gCol).Value
+                lambdaBack = DGOption.Rows.Item(2).Cells(gCol).Value
+                epsPlan = DGOption.Rows.Item(3).Cells(gCol).Value
                 If DGOption.Rows.Item(4).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                DGOption.Rows.Item(6).Cells(gCol).Value = CStr(PMS_BkGrd(alpha, beta, bk1, bk2, nSided))
+                DGOption.Rows.Item(6).Cells(gCol).Value = CStr(PMS_BkGrd(alpha, beta, lambdaBack, epsPlan, nSided))
 
             Case 67
-                Dim bk1, bk2, bk3 As Single
+                Dim lambdaC, epsPlan, k As Single
                 Dim nCases, nControls As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                bk1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                bk2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                bk3 = DGOption.Rows.Item(4).Cells(gCol).Value
+                lambdaC = DGOption.Rows.Item(2).Cells(gCol).Value
+                epsPlan = DGOption.Rows.Item(3).Cells(gCol).Value
+                k = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                Call PMS_unknBkGrd(alpha, beta, bk1, bk2, bk3, nSided, nCases, nControls, NT)
+                Call PMS_unknBkGrd(alpha, beta, lambdaC, epsPlan, k, nSided, nCases, nControls, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nCases)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nControls)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 68
-                Dim bk1, bk2, bk3 As Single
+                Dim lambdaC, epsPlan, m As Single
                 Dim nCases, nControls As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                bk1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                bk2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                bk3 = DGOption.Rows.Item(4).Cells(gCol).Value
+                lambdaC = DGOption.Rows.Item(2).Cells(gCol).Value
+                epsPlan = DGOption.Rows.Item(3).Cells(gCol).Value
+                m = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                Call PMS_MCaseControl(alpha, beta, bk1, bk2, bk3, nSided, nCases, nControls, NT)
+                Call PMS_MCaseControl(alpha, beta, lambdaC, epsPlan, m, nSided, nCases, nControls, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nCases)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nControls)
@@ -937,15 +937,15 @@ Public Class Table_SS
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 731
-                Dim hazRatio, subA, subB, subC, subD As Single
+                Dim hazRatio, cmiMainS, cmiMainT, censS, censT As Single
                 Dim nEvents As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 hazRatio = DGOption.Rows.Item(2).Cells(gCol).Value
-                subA = DGOption.Rows.Item(3).Cells(gCol).Value
-                subB = DGOption.Rows.Item(4).Cells(gCol).Value
-                subC = DGOption.Rows.Item(5).Cells(gCol).Value
-                subD = DGOption.Rows.Item(6).Cells(gCol).Value
+                cmiMainS = DGOption.Rows.Item(3).Cells(gCol).Value
+                cmiMainT = DGOption.Rows.Item(4).Cells(gCol).Value
+                censS = DGOption.Rows.Item(5).Cells(gCol).Value
+                censT = DGOption.Rows.Item(6).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(7).Cells(gCol).Value
                 If DGOption.Rows.Item(8).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -953,7 +953,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call sub_dist_HR(alpha, beta, hazRatio, subA, subB, subC, subD, ratio, nSided, nEvents, n1, n2, NT)
+                Call sub_dist_HR(alpha, beta, hazRatio, cmiMainS, cmiMainT, censS, censT, ratio, nSided, nEvents, n1, n2, NT)
 
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(nEvents)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n1)
@@ -961,15 +961,15 @@ Public Class Table_SS
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(NT)
 
             Case 732
-                Dim hazRatio, avgA, tAccrual, tFollow, pLoss As Single
+                Dim hazRatio, cmiMain, tPoint, tAccrual, tFollow As Single
                 Dim nEvents As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 hazRatio = DGOption.Rows.Item(2).Cells(gCol).Value
-                avgA = DGOption.Rows.Item(3).Cells(gCol).Value
-                tAccrual = DGOption.Rows.Item(4).Cells(gCol).Value
-                tFollow = DGOption.Rows.Item(5).Cells(gCol).Value
-                pLoss = DGOption.Rows.Item(6).Cells(gCol).Value
+                cmiMain = DGOption.Rows.Item(3).Cells(gCol).Value
+                tPoint = DGOption.Rows.Item(4).Cells(gCol).Value
+                tAccrual = DGOption.Rows.Item(5).Cells(gCol).Value
+                tFollow = DGOption.Rows.Item(6).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(7).Cells(gCol).Value
                 If DGOption.Rows.Item(8).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -977,7 +977,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call sub_dist_avg_HR(alpha, beta, hazRatio, avgA, tAccrual, tFollow, pLoss, ratio, nSided, nEvents, n1, n2, NT)
+                Call sub_dist_avg_HR(alpha, beta, hazRatio, cmiMain, tPoint, tAccrual, tFollow, ratio, nSided, nEvents, n1, n2, NT)
 
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(nEvents)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n1)
@@ -985,18 +985,18 @@ Public Class Table_SS
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(NT)
 
             Case 741
-                Dim hazRatio, csRate1, csRate2, csRate3, csRate4, tAccrual, tFollow, pLoss As Single
+                Dim hazRatio, cmiMainS, cmiMainT, cmiCrS, cmiCrT, tPoint, tAccrual, tFollow As Single
                 Dim nEvents As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 hazRatio = DGOption.Rows.Item(2).Cells(gCol).Value
-                csRate1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                csRate2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                csRate3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                csRate4 = DGOption.Rows.Item(6).Cells(gCol).Value
-                tAccrual = DGOption.Rows.Item(7).Cells(gCol).Value
-                tFollow = DGOption.Rows.Item(8).Cells(gCol).Value
-                pLoss = DGOption.Rows.Item(9).Cells(gCol).Value
+                cmiMainS = DGOption.Rows.Item(3).Cells(gCol).Value
+                cmiMainT = DGOption.Rows.Item(4).Cells(gCol).Value
+                cmiCrS = DGOption.Rows.Item(5).Cells(gCol).Value
+                cmiCrT = DGOption.Rows.Item(6).Cells(gCol).Value
+                tPoint = DGOption.Rows.Item(7).Cells(gCol).Value
+                tAccrual = DGOption.Rows.Item(8).Cells(gCol).Value
+                tFollow = DGOption.Rows.Item(9).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(10).Cells(gCol).Value
                 If DGOption.Rows.Item(11).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1004,7 +1004,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Causespecific_1CR_HR(alpha, beta, hazRatio, csRate1, csRate2, csRate3, csRate4, tAccrual, tFollow, pLoss, ratio, nSided, nEvents, n1, n2, NT)
+                Call Causespecific_1CR_HR(alpha, beta, hazRatio, cmiMainS, cmiMainT, cmiCrS, cmiCrT, tPoint, tAccrual, tFollow, ratio, nSided, nEvents, n1, n2, NT)
 
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(nEvents)
                 DGOption.Rows.Item(14).Cells(gCol).Value = CStr(n1)
@@ -1012,20 +1012,20 @@ Public Class Table_SS
                 DGOption.Rows.Item(16).Cells(gCol).Value = CStr(NT)
 
             Case 742
-                Dim hazRatio, csRate1, csRate2, csRate3, csRate4, csRate5, csRate6, tAccrual, tFollow, pLoss As Single
+                Dim hazRatio, cmiMainS, cmiMainT, cmiCr1S, cmiCr1T, cmiCr2S, cmiCr2T, tPoint, tAccrual, tFollow As Single
                 Dim nEvents As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 hazRatio = DGOption.Rows.Item(2).Cells(gCol).Value
-                csRate1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                csRate2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                csRate3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                csRate4 = DGOption.Rows.Item(6).Cells(gCol).Value
-                csRate5 = DGOption.Rows.Item(7).Cells(gCol).Value
-                csRate6 = DGOption.Rows.Item(8).Cells(gCol).Value
-                tAccrual = DGOption.Rows.Item(9).Cells(gCol).Value
-                tFollow = DGOption.Rows.Item(10).Cells(gCol).Value
-                pLoss = DGOption.Rows.Item(11).Cells(gCol).Value
+                cmiMainS = DGOption.Rows.Item(3).Cells(gCol).Value
+                cmiMainT = DGOption.Rows.Item(4).Cells(gCol).Value
+                cmiCr1S = DGOption.Rows.Item(5).Cells(gCol).Value
+                cmiCr1T = DGOption.Rows.Item(6).Cells(gCol).Value
+                cmiCr2S = DGOption.Rows.Item(7).Cells(gCol).Value
+                cmiCr2T = DGOption.Rows.Item(8).Cells(gCol).Value
+                tPoint = DGOption.Rows.Item(9).Cells(gCol).Value
+                tAccrual = DGOption.Rows.Item(10).Cells(gCol).Value
+                tFollow = DGOption.Rows.Item(11).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(12).Cells(gCol).Value
                 If DGOption.Rows.Item(13).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1033,7 +1033,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Causespecific_2CR_HR(alpha, beta, hazRatio, csRate1, csRate2, csRate3, csRate4, csRate5, csRate6, tAccrual, tFollow, pLoss, ratio, nSided, nEvents, n1, n2, NT)
+                Call Causespecific_2CR_HR(alpha, beta, hazRatio, cmiMainS, cmiMainT, cmiCr1S, cmiCr1T, cmiCr2S, cmiCr2T, tPoint, tAccrual, tFollow, ratio, nSided, nEvents, n1, n2, NT)
 
                 DGOption.Rows.Item(15).Cells(gCol).Value = CStr(nEvents)
                 DGOption.Rows.Item(16).Cells(gCol).Value = CStr(n1)
@@ -1142,14 +1142,14 @@ Public Class Table_SS
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(NT)
 
             Case 94
-                Dim conf, orWidth As Single
+                Dim conf, eps As Single
                 conf = 1 - CSng(DGOption.Rows.Item(0).Cells(gCol).Value)
-                orWidth = DGOption.Rows.Item(1).Cells(gCol).Value
+                eps = DGOption.Rows.Item(1).Cells(gCol).Value
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
 
-                Call CI_OR_Independent(conf, orWidth, p1, p2, ratio, n1, n2, NT)
+                Call CI_OR_Independent(conf, eps, p1, p2, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n2)
@@ -1226,13 +1226,13 @@ Public Class Table_SS
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(NT)
 
             Case 102
-                Dim meanDiff, sd, rho, slopeR As Single
+                Dim slopeDiff, sd, rho, dt2 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
+                slopeDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                slopeR = DGOption.Rows.Item(5).Cells(gCol).Value
+                dt2 = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1240,19 +1240,19 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Post_Rslope(alpha, beta, meanDiff, sd, rho, slopeR, ratio, nSided, n1, n2, NT)
+                Call Post_Rslope(alpha, beta, slopeDiff, sd, rho, dt2, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(NT)
 
             Case 103
-                Dim meanDiff, sd, weightR As Single
+                Dim meanDiff, sd, rWeight As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
-                weightR = DGOption.Rows.Item(4).Cells(gCol).Value
+                rWeight = DGOption.Rows.Item(4).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(5).Cells(gCol).Value
                 If DGOption.Rows.Item(6).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1260,64 +1260,64 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call Post_Rweight(alpha, beta, meanDiff, sd, weightR, ratio, nSided, n1, n2, NT)
+                Call Post_Rweight(alpha, beta, meanDiff, sd, rWeight, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 1112        ' Noninferiority tests, matched 2 means, difference version
-                Dim delta, sigma, niK As Single
+                Dim stdDiff, stdLimit As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                delta = DGOption.Rows.Item(1).Cells(gCol).Value
-                sigma = DGOption.Rows.Item(2).Cells(gCol).Value
-                niK = DGOption.Rows.Item(3).Cells(gCol).Value
+                beta = DGOption.Rows.Item(1).Cells(gCol).Value
+                stdDiff = DGOption.Rows.Item(2).Cells(gCol).Value
+                stdLimit = DGOption.Rows.Item(3).Cells(gCol).Value
 
-                Call NI_Diff2Means_Matched(alpha, delta, sigma, niK, NT)
+                Call NI_Diff2Means_Matched(alpha, beta, stdDiff, stdLimit, NT)
 
                 DGOption.Rows.Item(5).Cells(gCol).Value = CStr(NT)
 
             Case 1121        ' Noninferiority tests, 2 proportions, independent
-                Dim delta, niRate As Single
+                Dim eta As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                delta = DGOption.Rows.Item(1).Cells(gCol).Value
+                beta = DGOption.Rows.Item(1).Cells(gCol).Value
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                niRate = DGOption.Rows.Item(4).Cells(gCol).Value
+                eta = DGOption.Rows.Item(4).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(5).Cells(gCol).Value
 
-                Call NI_Diff2Ps_Independent(alpha, delta, p1, p2, niRate, ratio, n1, n2, NT)
+                Call NI_Diff2Ps_Independent(alpha, beta, p1, p2, eta, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(NT)
 
             Case 1122        ' Noninferiority tests, 2 proportions, matched
-                Dim delta, niRate, niRate2 As Single
+                Dim eta, pi11 As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                delta = DGOption.Rows.Item(1).Cells(gCol).Value
+                beta = DGOption.Rows.Item(1).Cells(gCol).Value
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                niRate2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                niRate = DGOption.Rows.Item(5).Cells(gCol).Value
+                pi11 = DGOption.Rows.Item(4).Cells(gCol).Value
+                eta = DGOption.Rows.Item(5).Cells(gCol).Value
 
-                Call NI_Diff2Ps_Matched(alpha, delta, p1, p2, niRate2, niRate, NT)
+                Call NI_Diff2Ps_Matched(alpha, beta, p1, p2, pi11, eta, NT)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(NT)
 
             Case 1131
-                Dim delta, hzr1, hzr2, hzr3, hzr4, hzr5, hzr6 As Single
+                Dim hr0, hr1, lambdaS, accrual, followUp, censRate As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                delta = DGOption.Rows.Item(1).Cells(gCol).Value
-                hzr1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                hzr2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                hzr3 = DGOption.Rows.Item(4).Cells(gCol).Value
-                hzr4 = DGOption.Rows.Item(5).Cells(gCol).Value
-                hzr5 = DGOption.Rows.Item(6).Cells(gCol).Value
-                hzr6 = DGOption.Rows.Item(7).Cells(gCol).Value
+                beta = DGOption.Rows.Item(1).Cells(gCol).Value
+                hr0 = DGOption.Rows.Item(2).Cells(gCol).Value
+                hr1 = DGOption.Rows.Item(3).Cells(gCol).Value
+                lambdaS = DGOption.Rows.Item(4).Cells(gCol).Value
+                accrual = DGOption.Rows.Item(5).Cells(gCol).Value
+                followUp = DGOption.Rows.Item(6).Cells(gCol).Value
+                censRate = DGOption.Rows.Item(7).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(8).Cells(gCol).Value
 
-                Call NI_HR(alpha, delta, hzr1, hzr2, hzr3, hzr4, hzr5, hzr6, ratio, n1, n2, NT)
+                Call NI_HR(alpha, beta, hr0, hr1, lambdaS, accrual, followUp, censRate, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n2)
@@ -1325,13 +1325,13 @@ Public Class Table_SS
 
             Case 1211
                 Dim meanDiff, sd, rho As Single
-                Dim nPeriods As Integer
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1339,7 +1339,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call NAD_Cont(alpha, beta, meanDiff, sd, rho, nPeriods, ratio, nSided, n1, n2, NT)
+                Call NAD_Cont(alpha, beta, meanDiff, sd, rho, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
@@ -1347,13 +1347,13 @@ Public Class Table_SS
 
             Case 1212
                 Dim meanDiff, sd, rho As Single
-                Dim nPeriods As Integer
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1361,7 +1361,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call AD_Cont(alpha, beta, meanDiff, sd, rho, nPeriods, ratio, nSided, n1, n2, NT)
+                Call AD_Cont(alpha, beta, meanDiff, sd, rho, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
@@ -1369,13 +1369,13 @@ Public Class Table_SS
 
             Case 1221
                 Dim meanDiff, sd, rho As Single
-                Dim nPeriods As Integer
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1383,7 +1383,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call NAD_Binary(alpha, beta, meanDiff, sd, rho, nPeriods, ratio, nSided, n1, n2, NT)
+                Call NAD_Binary(alpha, beta, meanDiff, sd, rho, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
@@ -1391,13 +1391,13 @@ Public Class Table_SS
 
             Case 1222
                 Dim meanDiff, sd, rho As Single
-                Dim nPeriods As Integer
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1405,21 +1405,21 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call AD_Binary(alpha, beta, meanDiff, sd, rho, nPeriods, ratio, nSided, n1, n2, NT)
+                Call AD_Binary(alpha, beta, meanDiff, sd, rho, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(NT)
 
             Case 1232
-                Dim ordA, ordB, rho As Single
-                Dim nPeriods As Integer
+                Dim orPlan, gam, rho As Single
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                ordA = DGOption.Rows.Item(2).Cells(gCol).Value
-                ordB = DGOption.Rows.Item(3).Cells(gCol).Value
+                orPlan = DGOption.Rows.Item(2).Cells(gCol).Value
+                gam = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1427,23 +1427,23 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call NAD_Ordinal(alpha, beta, ordA, ordB, rho, nPeriods, ratio, nSided, n1, n2, NT)
+                Call NAD_Ordinal(alpha, beta, orPlan, gam, rho, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(NT)
 
             Case 1242
-                Dim rateA, rateB, rateC, rateD, rateE As Single
-                Dim nPeriods As Integer
+                Dim lamS, lamT, cvS, cvT, FU As Single
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                rateA = DGOption.Rows.Item(2).Cells(gCol).Value
-                rateB = DGOption.Rows.Item(3).Cells(gCol).Value
-                rateC = DGOption.Rows.Item(4).Cells(gCol).Value
-                rateD = DGOption.Rows.Item(5).Cells(gCol).Value
-                rateE = DGOption.Rows.Item(6).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(7).Cells(gCol).Value
+                lamS = DGOption.Rows.Item(2).Cells(gCol).Value
+                lamT = DGOption.Rows.Item(3).Cells(gCol).Value
+                cvS = DGOption.Rows.Item(4).Cells(gCol).Value
+                cvT = DGOption.Rows.Item(5).Cells(gCol).Value
+                FU = DGOption.Rows.Item(6).Cells(gCol).Value
+                m = DGOption.Rows.Item(7).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(8).Cells(gCol).Value
                 If DGOption.Rows.Item(9).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1451,21 +1451,21 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call AD_Rate(alpha, beta, rateA, rateB, rateC, rateD, rateE, nPeriods, ratio, nSided, n1, n2, NT)
+                Call AD_Rate(alpha, beta, lamS, lamT, cvS, cvT, FU, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(13).Cells(gCol).Value = CStr(NT)
 
             Case 1251
-                Dim rateA, rateB, rho As Single
-                Dim nPeriods As Integer
+                Dim gamS, gamT, rho As Single
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                rateA = DGOption.Rows.Item(2).Cells(gCol).Value
-                rateB = DGOption.Rows.Item(3).Cells(gCol).Value
+                gamS = DGOption.Rows.Item(2).Cells(gCol).Value
+                gamT = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -1473,7 +1473,7 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                Call NAD_Survival(alpha, beta, rateA, rateB, rho, nPeriods, ratio, nSided, n1, n2, NT)
+                Call NAD_Survival(alpha, beta, gamS, gamT, rho, m, ratio, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(n2)
@@ -1481,202 +1481,202 @@ Public Class Table_SS
 
             Case 126
                 Dim meanDiff, sd, rho As Single
-                Dim nPeriods As Integer
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 rho = DGOption.Rows.Item(4).Cells(gCol).Value
-                nPeriods = DGOption.Rows.Item(5).Cells(gCol).Value
+                m = DGOption.Rows.Item(5).Cells(gCol).Value
                 If DGOption.Rows.Item(6).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                Call AD_Matched(alpha, beta, meanDiff, sd, rho, nPeriods, nSided, NT)
+                Call AD_Matched(alpha, beta, meanDiff, sd, rho, m, nSided, NT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(NT)
 
             Case 127
-                Dim meanDiff, sd, crA, icc As Single
-                Dim nPeriods As Integer
+                Dim meanDiff, sd, eta, omega As Single
+                Dim m As Integer
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
-                crA = DGOption.Rows.Item(4).Cells(gCol).Value
-                icc = DGOption.Rows.Item(5).Cells(gCol).Value
+                eta = DGOption.Rows.Item(4).Cells(gCol).Value
+                omega = DGOption.Rows.Item(5).Cells(gCol).Value
                 ' Converted through Single first, then CInt rounds half to even, so 2.5 becomes 2
                 ' and 3.5 becomes 4.
-                nPeriods = CInt(CSng(DGOption.Rows.Item(6).Cells(gCol).Value))
+                m = CInt(CSng(DGOption.Rows.Item(6).Cells(gCol).Value))
                 If DGOption.Rows.Item(7).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                Call NAD_Cross(alpha, beta, meanDiff, sd, crA, icc, nPeriods, nSided, NT)
+                Call NAD_Cross(alpha, beta, meanDiff, sd, eta, omega, m, nSided, NT)
 
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(NT)
 
             Case 1310
                 Dim nCS As Long
-                Dim rho, icc As Single
-                Dim swd1, swd2, swd3, swd4, swd5 As Integer
-                Dim resB, resC, resD, resE As Double
-                Dim nClus, nSubj As Long
+                Dim rho, omega As Single
+                Dim nArms, nRunIn, nSteps, nPerStep, m As Integer
+                Dim rCS, deSWD, deCluster, deFull As Double
+                Dim nSWD, kSWD As Long
                 nCS = DGOption.Rows.Item(0).Cells(gCol).Value
                 rho = DGOption.Rows.Item(1).Cells(gCol).Value
-                icc = DGOption.Rows.Item(2).Cells(gCol).Value
-                swd1 = DGOption.Rows.Item(3).Cells(gCol).Value
-                swd2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                swd3 = DGOption.Rows.Item(5).Cells(gCol).Value
-                swd4 = DGOption.Rows.Item(6).Cells(gCol).Value
-                swd5 = DGOption.Rows.Item(7).Cells(gCol).Value
+                omega = DGOption.Rows.Item(2).Cells(gCol).Value
+                nArms = DGOption.Rows.Item(3).Cells(gCol).Value
+                nRunIn = DGOption.Rows.Item(4).Cells(gCol).Value
+                nSteps = DGOption.Rows.Item(5).Cells(gCol).Value
+                nPerStep = DGOption.Rows.Item(6).Cells(gCol).Value
+                m = DGOption.Rows.Item(7).Cells(gCol).Value
 
-                Call SWD_CS(nCS, rho, icc, swd1, swd2, swd3, swd4, swd5, resB, resC, resD, resE, nClus, nSubj)
+                Call SWD_CS(nCS, rho, omega, nArms, nRunIn, nSteps, nPerStep, m, rCS, deSWD, deCluster, deFull, nSWD, kSWD)
 
                 ' Real-valued results are shown with four decimals: 0.5 shows as 0.5000 and
                 ' 1234.56789 as 1234.5679.
-                DGOption.Rows.Item(9).Cells(gCol).Value = Format(resB, "###0.0000")
-                DGOption.Rows.Item(10).Cells(gCol).Value = Format(resC, "###0.0000")
-                DGOption.Rows.Item(11).Cells(gCol).Value = Format(resD, "###0.0000")
-                DGOption.Rows.Item(12).Cells(gCol).Value = Format(resE, "###0.0000")
-                DGOption.Rows.Item(13).Cells(gCol).Value = CStr(nClus)
-                DGOption.Rows.Item(14).Cells(gCol).Value = CStr(nSubj)
+                DGOption.Rows.Item(9).Cells(gCol).Value = Format(rCS, "###0.0000")
+                DGOption.Rows.Item(10).Cells(gCol).Value = Format(deSWD, "###0.0000")
+                DGOption.Rows.Item(11).Cells(gCol).Value = Format(deCluster, "###0.0000")
+                DGOption.Rows.Item(12).Cells(gCol).Value = Format(deFull, "###0.0000")
+                DGOption.Rows.Item(13).Cells(gCol).Value = CStr(nSWD)
+                DGOption.Rows.Item(14).Cells(gCol).Value = CStr(kSWD)
 
             Case 1311
-                Dim meanDiff, sd, rho, icc As Single
-                Dim swd1, swd2, swd3, swd4, swd5 As Integer
-                Dim resE As Double
-                Dim nClus, nSubj As Long
+                Dim meanDiff, sd, rho, omega As Single
+                Dim nArms, nRunIn, nSteps, nPerStep, m As Integer
+                Dim deFull As Double
+                Dim nSWD, kSWD As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 rho = DGOption.Rows.Item(5).Cells(gCol).Value
-                icc = DGOption.Rows.Item(6).Cells(gCol).Value
-                swd1 = DGOption.Rows.Item(7).Cells(gCol).Value
-                swd2 = DGOption.Rows.Item(8).Cells(gCol).Value
-                swd3 = DGOption.Rows.Item(9).Cells(gCol).Value
-                swd4 = DGOption.Rows.Item(10).Cells(gCol).Value
-                swd5 = DGOption.Rows.Item(11).Cells(gCol).Value
+                omega = DGOption.Rows.Item(6).Cells(gCol).Value
+                nArms = DGOption.Rows.Item(7).Cells(gCol).Value
+                nRunIn = DGOption.Rows.Item(8).Cells(gCol).Value
+                nSteps = DGOption.Rows.Item(9).Cells(gCol).Value
+                nPerStep = DGOption.Rows.Item(10).Cells(gCol).Value
+                m = DGOption.Rows.Item(11).Cells(gCol).Value
                 If DGOption.Rows.Item(12).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                DGOption.Rows.Item(14).Cells(gCol).Value = Format(resE, "###0.0000")
-                DGOption.Rows.Item(15).Cells(gCol).Value = CStr(nClus)
-                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(nSubj)
+                DGOption.Rows.Item(14).Cells(gCol).Value = Format(deFull, "###0.0000")
+                DGOption.Rows.Item(15).Cells(gCol).Value = CStr(nSWD)
+                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(kSWD)
 
             Case 1312
-                Dim rho, icc As Single
-                Dim swd1, swd2, swd3, swd4, swd5 As Integer
-                Dim resE As Double
-                Dim nClus, nSubj As Long
+                Dim rho, omega As Single
+                Dim nArms, nRunIn, nSteps, nPerStep, m As Integer
+                Dim deFull As Double
+                Dim nSWD, kSWD As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 rho = DGOption.Rows.Item(5).Cells(gCol).Value
-                icc = DGOption.Rows.Item(6).Cells(gCol).Value
-                swd1 = DGOption.Rows.Item(7).Cells(gCol).Value
-                swd2 = DGOption.Rows.Item(8).Cells(gCol).Value
-                swd3 = DGOption.Rows.Item(9).Cells(gCol).Value
-                swd4 = DGOption.Rows.Item(10).Cells(gCol).Value
-                swd5 = DGOption.Rows.Item(11).Cells(gCol).Value
+                omega = DGOption.Rows.Item(6).Cells(gCol).Value
+                nArms = DGOption.Rows.Item(7).Cells(gCol).Value
+                nRunIn = DGOption.Rows.Item(8).Cells(gCol).Value
+                nSteps = DGOption.Rows.Item(9).Cells(gCol).Value
+                nPerStep = DGOption.Rows.Item(10).Cells(gCol).Value
+                m = DGOption.Rows.Item(11).Cells(gCol).Value
                 If DGOption.Rows.Item(12).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                DGOption.Rows.Item(14).Cells(gCol).Value = Format(resE, "###0.0000")
-                DGOption.Rows.Item(15).Cells(gCol).Value = CStr(nClus)
-                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(nSubj)
+                DGOption.Rows.Item(14).Cells(gCol).Value = Format(deFull, "###0.0000")
+                DGOption.Rows.Item(15).Cells(gCol).Value = CStr(nSWD)
+                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(kSWD)
 
             Case 1320
                 Dim nCC As Long
-                Dim rho, icc, cac As Single
-                Dim swd1, swd2, swd3, swd4, swd5 As Integer
-                Dim resA, resC, resD, resE As Double
-                Dim nClus As Long
+                Dim rho, omega, piIAC As Single
+                Dim nArms, nRunIn, nSteps, nPerStep, m As Integer
+                Dim rCC, deSWD, deCluster, deFull As Double
+                Dim nSWD As Long
                 nCC = DGOption.Rows.Item(0).Cells(gCol).Value
                 rho = DGOption.Rows.Item(1).Cells(gCol).Value
-                icc = DGOption.Rows.Item(2).Cells(gCol).Value
-                cac = DGOption.Rows.Item(3).Cells(gCol).Value
-                swd1 = DGOption.Rows.Item(4).Cells(gCol).Value
-                swd2 = DGOption.Rows.Item(5).Cells(gCol).Value
-                swd3 = DGOption.Rows.Item(6).Cells(gCol).Value
-                swd4 = DGOption.Rows.Item(7).Cells(gCol).Value
-                swd5 = DGOption.Rows.Item(8).Cells(gCol).Value
+                omega = DGOption.Rows.Item(2).Cells(gCol).Value
+                piIAC = DGOption.Rows.Item(3).Cells(gCol).Value
+                nArms = DGOption.Rows.Item(4).Cells(gCol).Value
+                nRunIn = DGOption.Rows.Item(5).Cells(gCol).Value
+                nSteps = DGOption.Rows.Item(6).Cells(gCol).Value
+                nPerStep = DGOption.Rows.Item(7).Cells(gCol).Value
+                m = DGOption.Rows.Item(8).Cells(gCol).Value
 
-                Call SWD_CC(nCC, rho, icc, cac, swd1, swd2, swd3, swd4, swd5, resA, resC, resD, resE, nClus)
+                Call SWD_CC(nCC, rho, omega, piIAC, nArms, nRunIn, nSteps, nPerStep, m, rCC, deSWD, deCluster, deFull, nSWD)
 
-                DGOption.Rows.Item(10).Cells(gCol).Value = Format(resA, "###0.0000")
-                DGOption.Rows.Item(11).Cells(gCol).Value = Format(resC, "###0.0000")
-                DGOption.Rows.Item(12).Cells(gCol).Value = Format(resD, "###0.0000")
-                DGOption.Rows.Item(13).Cells(gCol).Value = Format(resE, "###0.0000")
-                DGOption.Rows.Item(14).Cells(gCol).Value = CStr(nClus)
+                DGOption.Rows.Item(10).Cells(gCol).Value = Format(rCC, "###0.0000")
+                DGOption.Rows.Item(11).Cells(gCol).Value = Format(deSWD, "###0.0000")
+                DGOption.Rows.Item(12).Cells(gCol).Value = Format(deCluster, "###0.0000")
+                DGOption.Rows.Item(13).Cells(gCol).Value = Format(deFull, "###0.0000")
+                DGOption.Rows.Item(14).Cells(gCol).Value = CStr(nSWD)
 
             Case 1321
-                Dim meanDiff, sd, rho, icc, cac As Single
-                Dim swd1, swd2, swd3, swd4, swd5 As Integer
-                Dim resE As Double
-                Dim nClus As Long
+                Dim meanDiff, sd, rho, omega, piIAC As Single
+                Dim nArms, nRunIn, nSteps, nPerStep, m As Integer
+                Dim deFull As Double
+                Dim nSWD As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 meanDiff = DGOption.Rows.Item(2).Cells(gCol).Value
                 sd = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 rho = DGOption.Rows.Item(5).Cells(gCol).Value
-                icc = DGOption.Rows.Item(6).Cells(gCol).Value
-                cac = DGOption.Rows.Item(7).Cells(gCol).Value
-                swd1 = DGOption.Rows.Item(8).Cells(gCol).Value
-                swd2 = DGOption.Rows.Item(9).Cells(gCol).Value
-                swd3 = DGOption.Rows.Item(10).Cells(gCol).Value
-                swd4 = DGOption.Rows.Item(11).Cells(gCol).Value
-                swd5 = DGOption.Rows.Item(12).Cells(gCol).Value
+                omega = DGOption.Rows.Item(6).Cells(gCol).Value
+                piIAC = DGOption.Rows.Item(7).Cells(gCol).Value
+                nArms = DGOption.Rows.Item(8).Cells(gCol).Value
+                nRunIn = DGOption.Rows.Item(9).Cells(gCol).Value
+                nSteps = DGOption.Rows.Item(10).Cells(gCol).Value
+                nPerStep = DGOption.Rows.Item(11).Cells(gCol).Value
+                m = DGOption.Rows.Item(12).Cells(gCol).Value
                 If DGOption.Rows.Item(13).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                DGOption.Rows.Item(15).Cells(gCol).Value = Format(resE, "###0.0000")
-                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(nClus)
+                DGOption.Rows.Item(15).Cells(gCol).Value = Format(deFull, "###0.0000")
+                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(nSWD)
 
             Case 1322
-                Dim rho, icc, cac As Single
-                Dim swd1, swd2, swd3, swd4, swd5 As Integer
-                Dim resE As Double
-                Dim nClus As Long
+                Dim rho, omega, piIAC As Single
+                Dim nArms, nRunIn, nSteps, nPerStep, m As Integer
+                Dim deFull As Double
+                Dim nSWD As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
                 rho = DGOption.Rows.Item(5).Cells(gCol).Value
-                icc = DGOption.Rows.Item(6).Cells(gCol).Value
-                cac = DGOption.Rows.Item(7).Cells(gCol).Value
-                swd1 = DGOption.Rows.Item(8).Cells(gCol).Value
-                swd2 = DGOption.Rows.Item(9).Cells(gCol).Value
-                swd3 = DGOption.Rows.Item(10).Cells(gCol).Value
-                swd4 = DGOption.Rows.Item(11).Cells(gCol).Value
-                swd5 = DGOption.Rows.Item(12).Cells(gCol).Value
+                omega = DGOption.Rows.Item(6).Cells(gCol).Value
+                piIAC = DGOption.Rows.Item(7).Cells(gCol).Value
+                nArms = DGOption.Rows.Item(8).Cells(gCol).Value
+                nRunIn = DGOption.Rows.Item(9).Cells(gCol).Value
+                nSteps = DGOption.Rows.Item(10).Cells(gCol).Value
+                nPerStep = DGOption.Rows.Item(11).Cells(gCol).Value
+                m = DGOption.Rows.Item(12).Cells(gCol).Value
                 If DGOption.Rows.Item(13).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                DGOption.Rows.Item(15).Cells(gCol).Value = Format(resE, "###0.0000")
-                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(nClus)
+                DGOption.Rows.Item(15).Cells(gCol).Value = Format(deFull, "###0.0000")
+                DGOption.Rows.Item(16).Cells(gCol).Value = CStr(nSWD)
 
             Case 141
                 Dim nDose As Integer
@@ -1754,16 +1754,16 @@ Public Class Table_SS
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(rAH)
 
             Case 173
-                Dim simA, simB As Double
+                Dim simAlpha, simBeta As Double
                 Dim optR1, optR, optN1, optN, mmR1, mmR, mmN1, mmN As Integer
-                simA = DGOption.Rows.Item(0).Cells(gCol).Value
-                ' simB is 1 - power in Double. p1 and p2 are Single, so the CDbl values are
+                simAlpha = DGOption.Rows.Item(0).Cells(gCol).Value
+                ' simBeta is 1 - power in Double. p1 and p2 are Single, so the CDbl values are
                 ' narrowed back to Single before the call.
-                simB = 1 - CDbl(DGOption.Rows.Item(1).Cells(gCol).Value)
+                simBeta = 1 - CDbl(DGOption.Rows.Item(1).Cells(gCol).Value)
                 p1 = CDbl(DGOption.Rows.Item(2).Cells(gCol).Value)
                 p2 = CDbl(DGOption.Rows.Item(3).Cells(gCol).Value)
 
-                Call Simon_Fg(simA, simB, p1, p2, optR1, optR, optN1, optN, mmR1, mmR, mmN1, mmN)
+                Call Simon_Fg(simAlpha, simBeta, p1, p2, optR1, optR, optN1, optN, mmR1, mmR, mmN1, mmN)
 
                 ' Results are shown as "r/n" pairs, e.g. 3/13.
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(optR1) & "/" & CStr(optN1)
@@ -1844,7 +1844,7 @@ Public Class Table_SS
             Case 181
                 Dim power, p0, pA As Single
                 Dim nAH, rAH, nStage As Long
-                Dim cmA, cmB, cmC, cmD, cmE, cmF, cmOut1, cmOut2 As Double
+                Dim cmAlpha, cmPower, cmS0, cmSA, cmT, cmDA, cmC1, cmC2 As Double
                 Dim nCM1, nCM2 As Long
                 alpha = CDbl(DGOption.Rows.Item(0).Cells(gCol).Value)
                 power = CDbl(DGOption.Rows.Item(1).Cells(gCol).Value)
@@ -1860,27 +1860,27 @@ Public Class Table_SS
 
                 ' Rows 0 to 5 are read again as Double for CMsdesign; rows 0 to 3 are the same
                 ' cells already passed to AHern.
-                cmA = DGOption.Rows.Item(0).Cells(gCol).Value
-                cmB = DGOption.Rows.Item(1).Cells(gCol).Value
-                cmC = DGOption.Rows.Item(2).Cells(gCol).Value
-                cmD = DGOption.Rows.Item(3).Cells(gCol).Value
-                cmE = DGOption.Rows.Item(4).Cells(gCol).Value
-                cmF = DGOption.Rows.Item(5).Cells(gCol).Value
+                cmAlpha = DGOption.Rows.Item(0).Cells(gCol).Value
+                cmPower = DGOption.Rows.Item(1).Cells(gCol).Value
+                cmS0 = DGOption.Rows.Item(2).Cells(gCol).Value
+                cmSA = DGOption.Rows.Item(3).Cells(gCol).Value
+                cmT = DGOption.Rows.Item(4).Cells(gCol).Value
+                cmDA = DGOption.Rows.Item(5).Cells(gCol).Value
                 nStage = rAH
 
                 ' Case 182 is the same except that CMsdesign gets 1 instead of 2 as its first
                 ' argument.
-                Call CMsdesign(2, nStage, cmA, cmB, cmC, cmD, cmE, cmF, cmOut1, cmOut2, nCM1, nCM2)
+                Call CMsdesign(2, nStage, cmAlpha, cmPower, cmS0, cmSA, cmT, cmDA, cmC1, cmC2, nCM1, nCM2)
 
-                DGOption.Rows.Item(9).Cells(gCol).Value = Format(cmOut1, "###0.000")
-                DGOption.Rows.Item(10).Cells(gCol).Value = Format(cmOut2, "###0.000")
+                DGOption.Rows.Item(9).Cells(gCol).Value = Format(cmC1, "###0.000")
+                DGOption.Rows.Item(10).Cells(gCol).Value = Format(cmC2, "###0.000")
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(nCM1)
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(nCM2)
 
             Case 182
                 Dim power, p0, pA As Single
                 Dim nAH, rAH, nStage As Long
-                Dim cmA, cmB, cmC, cmD, cmE, cmF, cmOut1, cmOut2 As Double
+                Dim cmAlpha, cmPower, cmS0, cmSA, cmT, cmDA, cmC1, cmC2 As Double
                 Dim nCM1, nCM2 As Long
                 alpha = CDbl(DGOption.Rows.Item(0).Cells(gCol).Value)
                 power = CDbl(DGOption.Rows.Item(1).Cells(gCol).Value)
@@ -1892,61 +1892,61 @@ Public Class Table_SS
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(rAH)
 
-                cmA = DGOption.Rows.Item(0).Cells(gCol).Value
-                cmB = DGOption.Rows.Item(1).Cells(gCol).Value
-                cmC = DGOption.Rows.Item(2).Cells(gCol).Value
-                cmD = DGOption.Rows.Item(3).Cells(gCol).Value
-                cmE = DGOption.Rows.Item(4).Cells(gCol).Value
-                cmF = DGOption.Rows.Item(5).Cells(gCol).Value
+                cmAlpha = DGOption.Rows.Item(0).Cells(gCol).Value
+                cmPower = DGOption.Rows.Item(1).Cells(gCol).Value
+                cmS0 = DGOption.Rows.Item(2).Cells(gCol).Value
+                cmSA = DGOption.Rows.Item(3).Cells(gCol).Value
+                cmT = DGOption.Rows.Item(4).Cells(gCol).Value
+                cmDA = DGOption.Rows.Item(5).Cells(gCol).Value
                 nStage = rAH
 
-                Call CMsdesign(1, nStage, cmA, cmB, cmC, cmD, cmE, cmF, cmOut1, cmOut2, nCM1, nCM2)
+                Call CMsdesign(1, nStage, cmAlpha, cmPower, cmS0, cmSA, cmT, cmDA, cmC1, cmC2, nCM1, nCM2)
 
-                DGOption.Rows.Item(9).Cells(gCol).Value = Format(cmOut1, "###0.000")
-                DGOption.Rows.Item(10).Cells(gCol).Value = Format(cmOut2, "###0.000")
+                DGOption.Rows.Item(9).Cells(gCol).Value = Format(cmC1, "###0.000")
+                DGOption.Rows.Item(10).Cells(gCol).Value = Format(cmC2, "###0.000")
                 DGOption.Rows.Item(11).Cells(gCol).Value = CStr(nCM1)
                 DGOption.Rows.Item(12).Cells(gCol).Value = CStr(nCM2)
 
             Case 183
-                Dim bdP1, bdP2, bdQ, bdR, bdS, bdT As Single
-                Dim bdOut1, bdOut2, bdOut3, bdOut4, bdOut5, bdOut6 As Integer
-                Dim bdOut7 As Double
-                bdP1 = DGOption.Rows.Item(0).Cells(gCol).Value
-                bdP2 = DGOption.Rows.Item(1).Cells(gCol).Value
+                Dim bdAlphaR, bdAlphaT, bdPR0, bdPR1, bdPT0, bdPT1 As Single
+                Dim bdN1, bdCR1, bdCT1, bdN2, bdCR2, bdCT2 As Integer
+                Dim bdExAcc As Double
+                bdAlphaR = DGOption.Rows.Item(0).Cells(gCol).Value
+                bdAlphaT = DGOption.Rows.Item(1).Cells(gCol).Value
                 ' Power sits in row 2 here, after the two probabilities in rows 0 and 1.
                 beta = 1.0 - CSng(DGOption.Rows.Item(2).Cells(gCol).Value)
-                bdQ = DGOption.Rows.Item(3).Cells(gCol).Value
-                bdR = DGOption.Rows.Item(4).Cells(gCol).Value
-                bdS = DGOption.Rows.Item(5).Cells(gCol).Value
-                bdT = DGOption.Rows.Item(6).Cells(gCol).Value
+                bdPR0 = DGOption.Rows.Item(3).Cells(gCol).Value
+                bdPR1 = DGOption.Rows.Item(4).Cells(gCol).Value
+                bdPT0 = DGOption.Rows.Item(5).Cells(gCol).Value
+                bdPT1 = DGOption.Rows.Item(6).Cells(gCol).Value
 
                 ' On failure nothing is written, so the result rows stay empty. While the inputs
                 ' are unchanged, the same message comes back on the next cell move.
-                If Not BryantDayDLL(bdQ, bdR, bdS, bdT, bdP1, bdP2, beta, bdOut1, bdOut2, bdOut3, bdOut4, bdOut5, bdOut6, bdOut7) Then
+                If Not BryantDayDLL(bdPR0, bdPR1, bdPT0, bdPT1, bdAlphaR, bdAlphaT, beta, bdN1, bdCR1, bdCT1, bdN2, bdCR2, bdCT2, bdExAcc) Then
                     MsgBox("The system is unable to compute the sample size." & vbCrLf & "The sample size will be greater than 200.", MsgBoxStyle.Information, "Insufficient Memory")
                     Exit Sub
                 End If
 
-                ' The output order differs from grid order: bdOut2, bdOut3 and bdOut1 go to rows 8
-                ' to 10, and bdOut5, bdOut6 and bdOut4 to rows 12 to 14.
-                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(bdOut2)
-                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(bdOut3)
-                DGOption.Rows.Item(10).Cells(gCol).Value = CStr(bdOut1)
-                DGOption.Rows.Item(12).Cells(gCol).Value = CStr(bdOut5)
-                DGOption.Rows.Item(13).Cells(gCol).Value = CStr(bdOut6)
-                DGOption.Rows.Item(14).Cells(gCol).Value = CStr(bdOut4)
+                ' The output order differs from grid order: bdCR1, bdCT1 and bdN1 go to rows 8
+                ' to 10, and bdCR2, bdCT2 and bdN2 to rows 12 to 14.
+                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(bdCR1)
+                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(bdCT1)
+                DGOption.Rows.Item(10).Cells(gCol).Value = CStr(bdN1)
+                DGOption.Rows.Item(12).Cells(gCol).Value = CStr(bdCR2)
+                DGOption.Rows.Item(13).Cells(gCol).Value = CStr(bdCT2)
+                DGOption.Rows.Item(14).Cells(gCol).Value = CStr(bdN2)
 
             Case 184
-                Dim sweA, sweB As Single
+                Dim sweDiff, sweRate As Single
                 Dim sweP As Double
-                Dim sweSteps, nSWE As Long
-                sweA = DGOption.Rows.Item(0).Cells(gCol).Value
-                sweB = DGOption.Rows.Item(1).Cells(gCol).Value
+                Dim sweGroups, nSWE As Long
+                sweDiff = DGOption.Rows.Item(0).Cells(gCol).Value
+                sweRate = DGOption.Rows.Item(1).Cells(gCol).Value
                 sweP = DGOption.Rows.Item(2).Cells(gCol).Value
-                sweSteps = DGOption.Rows.Item(3).Cells(gCol).Value
+                sweGroups = DGOption.Rows.Item(3).Cells(gCol).Value
 
                 ' B is passed before A.
-                nSWE = SWE_N(sweB, sweA, sweSteps, sweP)
+                nSWE = SWE_N(sweRate, sweDiff, sweGroups, sweP)
 
                 DGOption.Rows.Item(5).Cells(gCol).Value = CStr(nSWE)
 
@@ -1988,164 +1988,164 @@ Public Class Table_SS
                 DGOption.Rows.Item(4).Cells(gCol).Value = CStr(NT)
 
             Case 2011
-                Dim ciWidth, kap As Single
+                Dim ciWidth, piDis As Single
                 alpha = 1 - CSng(DGOption.Rows.Item(0).Cells(gCol).Value)
                 ciWidth = DGOption.Rows.Item(1).Cells(gCol).Value
-                kap = DGOption.Rows.Item(2).Cells(gCol).Value
+                piDis = DGOption.Rows.Item(2).Cells(gCol).Value
 
-                NT = Agreement(alpha, ciWidth, kap)
+                NT = Agreement(alpha, ciWidth, piDis)
 
                 DGOption.Rows.Item(4).Cells(gCol).Value = CStr(NT)
 
             Case 2012
-                Dim repA, repB As Single
+                Dim wXi, xi As Single
                 alpha = 1 - CSng(DGOption.Rows.Item(0).Cells(gCol).Value)
-                repA = DGOption.Rows.Item(1).Cells(gCol).Value
-                repB = DGOption.Rows.Item(2).Cells(gCol).Value
+                wXi = DGOption.Rows.Item(1).Cells(gCol).Value
+                xi = DGOption.Rows.Item(2).Cells(gCol).Value
 
-                NT = Reprod(alpha, repA, repB)
+                NT = Reprod(alpha, wXi, xi)
 
                 DGOption.Rows.Item(4).Cells(gCol).Value = CStr(NT)
 
             Case 2013
-                Dim repA, repB, repC, kap As Single
-                Dim nAg1, nAg2, nAg3 As Long
+                Dim wXi, xi, wTheta, thetaDis As Single
+                Dim nTotal, nEq, mOpt As Long
                 alpha = 1 - CSng(DGOption.Rows.Item(0).Cells(gCol).Value)
-                repA = DGOption.Rows.Item(1).Cells(gCol).Value
-                repB = DGOption.Rows.Item(2).Cells(gCol).Value
-                repC = DGOption.Rows.Item(3).Cells(gCol).Value
-                kap = DGOption.Rows.Item(4).Cells(gCol).Value
+                wXi = DGOption.Rows.Item(1).Cells(gCol).Value
+                xi = DGOption.Rows.Item(2).Cells(gCol).Value
+                wTheta = DGOption.Rows.Item(3).Cells(gCol).Value
+                thetaDis = DGOption.Rows.Item(4).Cells(gCol).Value
 
-                ' The argument order is repA, repC, repB.
-                Call AgreeReprod(alpha, repA, repC, repB, kap, nAg1, nAg2, nAg3)
+                ' The argument order is wXi, wTheta, xi.
+                Call AgreeReprod(alpha, wXi, wTheta, xi, thetaDis, nTotal, nEq, mOpt)
 
-                DGOption.Rows.Item(7).Cells(gCol).Value = CStr(nAg1)
-                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nAg2)
-                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(nAg3)
+                DGOption.Rows.Item(7).Cells(gCol).Value = CStr(nTotal)
+                DGOption.Rows.Item(8).Cells(gCol).Value = CStr(nEq)
+                DGOption.Rows.Item(9).Cells(gCol).Value = CStr(mOpt)
 
             Case 2015
-                Dim ciWidth, kap, kap2 As Single
+                Dim ciWidth, piDis, kappa As Single
                 alpha = 1 - CSng(DGOption.Rows.Item(0).Cells(gCol).Value)
                 ciWidth = DGOption.Rows.Item(1).Cells(gCol).Value
-                kap = DGOption.Rows.Item(2).Cells(gCol).Value
-                kap2 = DGOption.Rows.Item(3).Cells(gCol).Value
+                piDis = DGOption.Rows.Item(2).Cells(gCol).Value
+                kappa = DGOption.Rows.Item(3).Cells(gCol).Value
 
-                NT = CohenKappa(alpha, ciWidth, kap, kap2)
+                NT = CohenKappa(alpha, ciWidth, piDis, kappa)
 
                 DGOption.Rows.Item(5).Cells(gCol).Value = CStr(NT)
 
             Case 213
-                Dim rocA, rocB, rocC, rocD As Single
+                Dim omega, fpr, tpr, ndRatio As Single
                 alpha = 1 - CSng(DGOption.Rows.Item(0).Cells(gCol).Value)
-                rocA = DGOption.Rows.Item(1).Cells(gCol).Value
-                rocB = DGOption.Rows.Item(2).Cells(gCol).Value
-                rocC = DGOption.Rows.Item(3).Cells(gCol).Value
-                rocD = DGOption.Rows.Item(4).Cells(gCol).Value
+                omega = DGOption.Rows.Item(1).Cells(gCol).Value
+                fpr = DGOption.Rows.Item(2).Cells(gCol).Value
+                tpr = DGOption.Rows.Item(3).Cells(gCol).Value
+                ndRatio = DGOption.Rows.Item(4).Cells(gCol).Value
 
-                ' The argument order is rocA, rocD, rocB, rocC, and only NT is written.
-                Call ROC_Single(alpha, rocA, rocD, rocB, rocC, n1, n2, NT)
+                ' The argument order is omega, ndRatio, fpr, tpr, and only NT is written.
+                Call ROC_Single(alpha, omega, ndRatio, fpr, tpr, n1, n2, NT)
 
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(NT)
 
             Case 11111       ' Noninferiority test, independent 2 means
-                Dim delta, sigma1, sigma2, varRatio, niRate As Single
+                Dim muS, muT, sigma, eta As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                delta = DGOption.Rows.Item(1).Cells(gCol).Value
-                sigma1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                sigma2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                varRatio = DGOption.Rows.Item(4).Cells(gCol).Value
-                niRate = DGOption.Rows.Item(5).Cells(gCol).Value
+                beta = DGOption.Rows.Item(1).Cells(gCol).Value
+                muS = DGOption.Rows.Item(2).Cells(gCol).Value
+                muT = DGOption.Rows.Item(3).Cells(gCol).Value
+                sigma = DGOption.Rows.Item(4).Cells(gCol).Value
+                eta = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
 
-                Call NI_2Means_Independent(alpha, delta, sigma1, sigma2, varRatio, niRate, ratio, n1, n2, NT)
+                Call NI_2Means_Independent(alpha, beta, muS, muT, sigma, eta, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 11112       ' Noninferiority tests, independent 2 means, difference version
-                Dim delta, sigma, niK As Single
+                Dim stdDiff, stdLimit As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                delta = DGOption.Rows.Item(1).Cells(gCol).Value
-                sigma = DGOption.Rows.Item(2).Cells(gCol).Value
-                niK = DGOption.Rows.Item(3).Cells(gCol).Value
+                beta = DGOption.Rows.Item(1).Cells(gCol).Value
+                stdDiff = DGOption.Rows.Item(2).Cells(gCol).Value
+                stdLimit = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
 
-                Call NI_Diff2Means_Independent(alpha, delta, sigma, niK, ratio, n1, n2, NT)
+                Call NI_Diff2Means_Independent(alpha, beta, stdDiff, stdLimit, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(NT)
 
             Case 119111       ' Noninferiority test, independent 2 means
-                Dim delta, sigma1, sigma2, varRatio, niRate As Single
-                ' Same routine as case 11111, but alpha and delta are halved first, so 0.05
+                Dim muS, muT, sigma, eta As Single
+                ' Same routine as case 11111, but alpha and beta are halved first, so 0.05
                 ' becomes 0.025 and 0.2 becomes 0.1. Cases 119112, 11912, 11921 and 11922 halve
                 ' them the same way.
                 alpha = CSng(DGOption.Rows.Item(0).Cells(gCol).Value) / 2
-                delta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
-                sigma1 = DGOption.Rows.Item(2).Cells(gCol).Value
-                sigma2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                varRatio = DGOption.Rows.Item(4).Cells(gCol).Value
-                niRate = DGOption.Rows.Item(5).Cells(gCol).Value
+                beta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
+                muS = DGOption.Rows.Item(2).Cells(gCol).Value
+                muT = DGOption.Rows.Item(3).Cells(gCol).Value
+                sigma = DGOption.Rows.Item(4).Cells(gCol).Value
+                eta = DGOption.Rows.Item(5).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(6).Cells(gCol).Value
 
-                Call NI_2Means_Independent(alpha, delta, sigma1, sigma2, varRatio, niRate, ratio, n1, n2, NT)
+                Call NI_2Means_Independent(alpha, beta, muS, muT, sigma, eta, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(10).Cells(gCol).Value = CStr(NT)
 
             Case 119112       ' Noninferiority tests, independent 2 means, difference version
-                Dim delta, sigma, niK As Single
+                Dim stdDiff, stdLimit As Single
                 alpha = CSng(DGOption.Rows.Item(0).Cells(gCol).Value) / 2
-                delta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
-                sigma = DGOption.Rows.Item(2).Cells(gCol).Value
-                niK = DGOption.Rows.Item(3).Cells(gCol).Value
+                beta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
+                stdDiff = DGOption.Rows.Item(2).Cells(gCol).Value
+                stdLimit = DGOption.Rows.Item(3).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(4).Cells(gCol).Value
 
-                Call NI_Diff2Means_Independent(alpha, delta, sigma, niK, ratio, n1, n2, NT)
+                Call NI_Diff2Means_Independent(alpha, beta, stdDiff, stdLimit, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(NT)
 
             Case 11912       ' Noninferiority tests, matched 2 means, difference version
-                Dim delta, sigma, niK As Single
+                Dim stdDiff, stdLimit As Single
                 alpha = CSng(DGOption.Rows.Item(0).Cells(gCol).Value) / 2
-                delta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
-                sigma = DGOption.Rows.Item(2).Cells(gCol).Value
-                niK = DGOption.Rows.Item(3).Cells(gCol).Value
+                beta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
+                stdDiff = DGOption.Rows.Item(2).Cells(gCol).Value
+                stdLimit = DGOption.Rows.Item(3).Cells(gCol).Value
 
-                Call NI_Diff2Means_Matched(alpha, delta, sigma, niK, NT)
+                Call NI_Diff2Means_Matched(alpha, beta, stdDiff, stdLimit, NT)
 
                 DGOption.Rows.Item(5).Cells(gCol).Value = CStr(NT)
 
             Case 11921       ' Noninferiority tests, 2 proportions, independent
-                Dim delta, niRate As Single
+                Dim eta As Single
                 alpha = CSng(DGOption.Rows.Item(0).Cells(gCol).Value) / 2
-                delta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
+                beta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                niRate = DGOption.Rows.Item(4).Cells(gCol).Value
+                eta = DGOption.Rows.Item(4).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(5).Cells(gCol).Value
 
-                Call NI_Diff2Ps_Independent(alpha, delta, p1, p2, niRate, ratio, n1, n2, NT)
+                Call NI_Diff2Ps_Independent(alpha, beta, p1, p2, eta, ratio, n1, n2, NT)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(n2)
                 DGOption.Rows.Item(9).Cells(gCol).Value = CStr(NT)
 
             Case 11922       ' Noninferiority tests, 2 proportions, matched
-                Dim delta, niRate, niRate2 As Single
+                Dim eta, pi11 As Single
                 alpha = CSng(DGOption.Rows.Item(0).Cells(gCol).Value) / 2
-                delta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
+                beta = CSng(DGOption.Rows.Item(1).Cells(gCol).Value) / 2
                 p1 = DGOption.Rows.Item(2).Cells(gCol).Value
                 p2 = DGOption.Rows.Item(3).Cells(gCol).Value
-                niRate2 = DGOption.Rows.Item(4).Cells(gCol).Value
-                niRate = DGOption.Rows.Item(5).Cells(gCol).Value
+                pi11 = DGOption.Rows.Item(4).Cells(gCol).Value
+                eta = DGOption.Rows.Item(5).Cells(gCol).Value
 
-                Call NI_Diff2Ps_Matched(alpha, delta, p1, p2, niRate2, niRate, NT)
+                Call NI_Diff2Ps_Matched(alpha, beta, p1, p2, pi11, eta, NT)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(NT)
 
@@ -2201,14 +2201,14 @@ Public Class Table_SS
                 DGOption.Rows.Item(4).Cells(gCol).Value = CStr(NT)    ' Show here
 
             Case 2121        ' One mean
-                Dim sigmaM, muM, deltaM, valM As Single
+                Dim power, seKnown, sePlan, prev As Single
                 Dim lfPower As Double
                 Dim lfN As Long
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
-                sigmaM = DGOption.Rows.Item(1).Cells(gCol).Value
-                muM = DGOption.Rows.Item(2).Cells(gCol).Value
-                deltaM = DGOption.Rows.Item(3).Cells(gCol).Value
-                valM = DGOption.Rows.Item(4).Cells(gCol).Value
+                power = DGOption.Rows.Item(1).Cells(gCol).Value
+                seKnown = DGOption.Rows.Item(2).Cells(gCol).Value
+                sePlan = DGOption.Rows.Item(3).Cells(gCol).Value
+                prev = DGOption.Rows.Item(4).Cells(gCol).Value
 
                 ' Here the default is one-sided: alpha is halved only for an exact "Two-sided",
                 ' e.g. 0.05 becomes 0.025, and a blank cell keeps alpha as entered.
@@ -2216,17 +2216,17 @@ Public Class Table_SS
                     alpha = alpha / 2
                 End If
 
-                Call LiFine_1sample_Mtd0(alpha, sigmaM, muM, deltaM, valM, NT, lfPower, lfN)
+                Call LiFine_1sample_Mtd0(alpha, power, seKnown, sePlan, prev, NT, lfPower, lfN)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(NT)     ' Show sample size here
 
             Case 2122
-                Dim riA, riB, riC As Single
+                Dim seA, seB, prev As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                riA = DGOption.Rows.Item(2).Cells(gCol).Value
-                riB = DGOption.Rows.Item(3).Cells(gCol).Value
-                riC = DGOption.Rows.Item(4).Cells(gCol).Value
+                seA = DGOption.Rows.Item(2).Cells(gCol).Value
+                seB = DGOption.Rows.Item(3).Cells(gCol).Value
+                prev = DGOption.Rows.Item(4).Cells(gCol).Value
                 ratio = DGOption.Rows.Item(5).Cells(gCol).Value
                 If DGOption.Rows.Item(6).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
@@ -2234,25 +2234,25 @@ Public Class Table_SS
                     nSided = 2
                 End If
 
-                ' ratio is passed before riC, and only NT reaches the grid.
-                Call RI_2sampleInd(alpha, beta, riA, riB, ratio, riC, nSided, n1, n2, NT)
+                ' ratio is passed before prev, and only NT reaches the grid.
+                Call RI_2sampleInd(alpha, beta, seA, seB, ratio, prev, nSided, n1, n2, NT)
 
                 DGOption.Rows.Item(8).Cells(gCol).Value = CStr(NT)
 
             Case 2123
-                Dim riA, riB, riC As Single
+                Dim seA, seB, prev As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
-                riA = DGOption.Rows.Item(2).Cells(gCol).Value
-                riB = DGOption.Rows.Item(3).Cells(gCol).Value
-                riC = DGOption.Rows.Item(4).Cells(gCol).Value
+                seA = DGOption.Rows.Item(2).Cells(gCol).Value
+                seB = DGOption.Rows.Item(3).Cells(gCol).Value
+                prev = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                Call RI_2samplePaired(alpha, beta, riA, riB, riC, nSided, NT)
+                Call RI_2samplePaired(alpha, beta, seA, seB, prev, nSided, NT)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(NT)
 
