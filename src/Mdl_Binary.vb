@@ -55,49 +55,49 @@ Module Mdl_Binary
     End Function
 
     ''' <summary>
-    ''' Proportional odds with the odds ratio ordA and the ties factor Γ = 1 - Σπ̄ᵢ³ = ordB typed in
+    ''' Proportional odds with the odds ratio orPlan and the ties factor Γ = 1 - Σπ̄ᵢ³ = gamma typed in
     ''' (Whitehead 1993): N = 3(1 + φ)²(zα + zβ)² / (φ (ln OR)² Γ), split by ComputeMN.
     ''' </summary>
-    Public Sub Ordinal_Gamma(alpha As Single, beta As Single, ordA As Single, ordB As Single, ratio As Single,
+    Public Sub Ordinal_Gamma(alpha As Single, beta As Single, orPlan As Single, gamma As Single, ratio As Single,
         nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Dim phi As Double = ratio, gam As Double = ordB
+        Dim phi As Double = ratio, gam As Double = gamma
         Dim za As Double = Z(1 - CDbl(alpha) / nSided), zb As Double = Z(1 - CDbl(beta))
-        Dim bigN As Double = 3 * (1 + phi) ^ 2 * (za + zb) ^ 2 / (phi * Math.Log(CDbl(ordA)) ^ 2 * gam)
+        Dim bigN As Double = 3 * (1 + phi) ^ 2 * (za + zb) ^ 2 / (phi * Math.Log(CDbl(orPlan)) ^ 2 * gam)
         Call ComputeMN(bigN, ratio, n1, n2, NT)
     End Sub
 
     ''' <summary>Proportional odds, 3 ordered categories of the standard group (Whitehead 1993).</summary>
-    Public Sub Ordinal_POdds3(alpha As Single, beta As Single, ordA As Single, cat1 As Single, cat2 As Single,
-        cat3 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Call POddsCore(alpha, beta, ordA, {cat1, cat2, cat3}, ratio, nSided, n1, n2, NT)
+    Public Sub Ordinal_POdds3(alpha As Single, beta As Single, orPlan As Single, piS1 As Single, piS2 As Single,
+        piS3 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
+        Call POddsCore(alpha, beta, orPlan, {piS1, piS2, piS3}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Proportional odds, 4 ordered categories of the standard group (Whitehead 1993).</summary>
-    Public Sub Ordinal_POdds4(alpha As Single, beta As Single, ordA As Single, cat1 As Single, cat2 As Single,
-        cat3 As Single, cat4 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long, ByRef n2 As Long,
+    Public Sub Ordinal_POdds4(alpha As Single, beta As Single, orPlan As Single, piS1 As Single, piS2 As Single,
+        piS3 As Single, piS4 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long, ByRef n2 As Long,
         ByRef NT As Long)
-        Call POddsCore(alpha, beta, ordA, {cat1, cat2, cat3, cat4}, ratio, nSided, n1, n2, NT)
+        Call POddsCore(alpha, beta, orPlan, {piS1, piS2, piS3, piS4}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Proportional odds, 5 ordered categories of the standard group (Whitehead 1993).</summary>
-    Public Sub Ordinal_POdds5(alpha As Single, beta As Single, ordA As Single, cat1 As Single, cat2 As Single,
-        cat3 As Single, cat4 As Single, cat5 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long,
+    Public Sub Ordinal_POdds5(alpha As Single, beta As Single, orPlan As Single, piS1 As Single, piS2 As Single,
+        piS3 As Single, piS4 As Single, piS5 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long,
         ByRef n2 As Long, ByRef NT As Long)
-        Call POddsCore(alpha, beta, ordA, {cat1, cat2, cat3, cat4, cat5}, ratio, nSided, n1, n2, NT)
+        Call POddsCore(alpha, beta, orPlan, {piS1, piS2, piS3, piS4, piS5}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Proportional odds, 6 ordered categories of the standard group (Whitehead 1993).</summary>
-    Public Sub Ordinal_POdds6(alpha As Single, beta As Single, ordA As Single, cat1 As Single, cat2 As Single,
-        cat3 As Single, cat4 As Single, cat5 As Single, cat6 As Single, ratio As Single, nSided As Integer,
+    Public Sub Ordinal_POdds6(alpha As Single, beta As Single, orPlan As Single, piS1 As Single, piS2 As Single,
+        piS3 As Single, piS4 As Single, piS5 As Single, piS6 As Single, ratio As Single, nSided As Integer,
         ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Call POddsCore(alpha, beta, ordA, {cat1, cat2, cat3, cat4, cat5, cat6}, ratio, nSided, n1, n2, NT)
+        Call POddsCore(alpha, beta, orPlan, {piS1, piS2, piS3, piS4, piS5, piS6}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Proportional odds, 7 ordered categories of the standard group (Whitehead 1993).</summary>
-    Public Sub Ordinal_POdds7(alpha As Single, beta As Single, ordA As Single, cat1 As Single, cat2 As Single,
-        cat3 As Single, cat4 As Single, cat5 As Single, cat6 As Single, cat7 As Single, ratio As Single,
+    Public Sub Ordinal_POdds7(alpha As Single, beta As Single, orPlan As Single, piS1 As Single, piS2 As Single,
+        piS3 As Single, piS4 As Single, piS5 As Single, piS6 As Single, piS7 As Single, ratio As Single,
         nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Call POddsCore(alpha, beta, ordA, {cat1, cat2, cat3, cat4, cat5, cat6, cat7}, ratio, nSided, n1, n2, NT)
+        Call POddsCore(alpha, beta, orPlan, {piS1, piS2, piS3, piS4, piS5, piS6, piS7}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>
@@ -105,9 +105,9 @@ Module Mdl_Binary
     ''' probabilities, takes Γ = 1 - Σπ̄ᵢ³ of the simple mean of the two groups, and sizes the trial as
     ''' Ordinal_Gamma does.
     ''' </summary>
-    Private Sub POddsCore(alpha As Single, beta As Single, OR_Plan As Single, piS() As Double, ratio As Single,
+    Private Sub POddsCore(alpha As Single, beta As Single, orPlan As Single, piS() As Double, ratio As Single,
         nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Dim oddsRatio As Double = OR_Plan, total As Double = 0, qS As Double = 0, qT As Double = 0, qTPrev As Double = 0
+        Dim oddsRatio As Double = orPlan, total As Double = 0, qS As Double = 0, qT As Double = 0, qTPrev As Double = 0
         Dim sumCube As Double = 0
         For Each p As Double In piS
             total += p
@@ -119,28 +119,28 @@ Module Mdl_Binary
             sumCube += ((piS(i) / total + qT - qTPrev) / 2) ^ 3
             qTPrev = qT
         Next
-        Call Ordinal_Gamma(alpha, beta, OR_Plan, CSng(1 - sumCube), ratio, nSided, n1, n2, NT)
+        Call Ordinal_Gamma(alpha, beta, orPlan, CSng(1 - sumCube), ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Non-proportional odds, 3 ordered categories in each group (Zhao, Rahardja &amp; Qu 2008).</summary>
-    Public Sub Ordinal_NP_Odds3(alpha As Single, beta As Single, cat1 As Single, cat2 As Single, cat3 As Single,
-        ctl1 As Single, ctl2 As Single, ctl3 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long,
+    Public Sub Ordinal_NP_Odds3(alpha As Single, beta As Single, piS1 As Single, piS2 As Single, piS3 As Single,
+        piT1 As Single, piT2 As Single, piT3 As Single, ratio As Single, nSided As Integer, ByRef n1 As Long,
         ByRef n2 As Long, ByRef NT As Long)
-        Call NPOddsCore(alpha, beta, {cat1, cat2, cat3}, {ctl1, ctl2, ctl3}, ratio, nSided, n1, n2, NT)
+        Call NPOddsCore(alpha, beta, {piS1, piS2, piS3}, {piT1, piT2, piT3}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Non-proportional odds, 4 ordered categories in each group (Zhao, Rahardja &amp; Qu 2008).</summary>
-    Public Sub Ordinal_NP_Odds4(alpha As Single, beta As Single, cat1 As Single, cat2 As Single, cat3 As Single,
-        cat4 As Single, ctl1 As Single, ctl2 As Single, ctl3 As Single, ctl4 As Single, ratio As Single,
+    Public Sub Ordinal_NP_Odds4(alpha As Single, beta As Single, piS1 As Single, piS2 As Single, piS3 As Single,
+        piS4 As Single, piT1 As Single, piT2 As Single, piT3 As Single, piT4 As Single, ratio As Single,
         nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Call NPOddsCore(alpha, beta, {cat1, cat2, cat3, cat4}, {ctl1, ctl2, ctl3, ctl4}, ratio, nSided, n1, n2, NT)
+        Call NPOddsCore(alpha, beta, {piS1, piS2, piS3, piS4}, {piT1, piT2, piT3, piT4}, ratio, nSided, n1, n2, NT)
     End Sub
 
     ''' <summary>Non-proportional odds, 5 ordered categories in each group (Zhao, Rahardja &amp; Qu 2008).</summary>
-    Public Sub Ordinal_NP_Odds5(alpha As Single, beta As Single, cat1 As Single, cat2 As Single, cat3 As Single,
-        cat4 As Single, cat5 As Single, ctl1 As Single, ctl2 As Single, ctl3 As Single, ctl4 As Single, ctl5 As Single,
+    Public Sub Ordinal_NP_Odds5(alpha As Single, beta As Single, piS1 As Single, piS2 As Single, piS3 As Single,
+        piS4 As Single, piS5 As Single, piT1 As Single, piT2 As Single, piT3 As Single, piT4 As Single, piT5 As Single,
         ratio As Single, nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Call NPOddsCore(alpha, beta, {cat1, cat2, cat3, cat4, cat5}, {ctl1, ctl2, ctl3, ctl4, ctl5}, ratio, nSided,
+        Call NPOddsCore(alpha, beta, {piS1, piS2, piS3, piS4, piS5}, {piT1, piT2, piT3, piT4, piT5}, ratio, nSided,
                         n1, n2, NT)
     End Sub
 

@@ -5,9 +5,9 @@ Module Mdl_PhaseII
     ''' least-squares regression of response on dose, m subjects at each of g doses, so that
     ''' Var(slope) = σ²/(m·D) with D the sum of squared dose deviations (Eq. 14.3). N = g·⌈m⌉.
     ''' </summary>
-    Public Function DoseResponse(alpha As Single, beta As Single, nDose As Integer, doseA As Single,
-        doseB As Single, nSided As Integer) As Long
-        Dim m As Double = (Z(1 - alpha / nSided) + Z(1 - beta)) ^ 2 / (doseA * doseB ^ 2)
+    Public Function DoseResponse(alpha As Single, beta As Single, nDose As Integer, doseD As Single,
+        doseRatio As Single, nSided As Integer) As Long
+        Dim m As Double = (Z(1 - alpha / nSided) + Z(1 - beta)) ^ 2 / (doseD * doseRatio ^ 2)
         Return nDose * CLng(Math.Ceiling(m))
     End Function
 
@@ -16,18 +16,18 @@ Module Mdl_PhaseII
     ''' Bonferroni level α/(g-1), unpooled variances, and Dunnett's (1955) square-root allocation
     ''' mRef = √(g-1)·m. Returns mRef, m and N = mRef + (g-1)·m.
     ''' </summary>
-    Public Sub ToRef_Binary(alpha As Single, beta As Single, nDose As Integer, refA As Single, refB As Single,
+    Public Sub ToRef_Binary(alpha As Single, beta As Single, nDose As Integer, piRef As Single, piMin As Single,
         ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        ToRefDesign(alpha, beta, nDose, refB * (1 - refB), refA * (1 - refA), refB - refA, n1, n2, NT)
+        ToRefDesign(alpha, beta, nDose, piMin * (1 - piMin), piRef * (1 - piRef), piMin - piRef, n1, n2, NT)
     End Sub
 
     ''' <summary>
     ''' Several comparisons with a reference, continuous endpoint with Δ = δMin/σPlan: the design of
     ''' ToRef_Binary with Var(ȳi - ȳRef) = σ²(1/m + 1/(√(g-1)·m)). Returns mRef, m and N.
     ''' </summary>
-    Public Sub ToRef_Continuous(alpha As Single, beta As Single, nDose As Integer, doseB As Single,
+    Public Sub ToRef_Continuous(alpha As Single, beta As Single, nDose As Integer, doseRatio As Single,
         ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        ToRefDesign(alpha, beta, nDose, 1, 1, doseB, n1, n2, NT)
+        ToRefDesign(alpha, beta, nDose, 1, 1, doseRatio, n1, n2, NT)
     End Sub
 
     ''' <summary>
@@ -94,12 +94,12 @@ Module Mdl_PhaseII
     ''' stop after stage 1 if X1 ≤ r1, declare the drug inactive if X1 + X2 ≤ r. N is searched up to
     ''' twice the A'Hern single-stage size. Outputs stay 0 when no design exists.
     ''' </summary>
-    Public Sub Simon_Fg(simA As Double, simB As Double, p1 As Single, p2 As Single, ByRef optR1 As Integer,
+    Public Sub Simon_Fg(simAlpha As Double, simBeta As Double, p1 As Single, p2 As Single, ByRef optR1 As Integer,
         ByRef optR As Integer, ByRef optN1 As Integer, ByRef optN As Integer, ByRef mmR1 As Integer,
         ByRef mmR As Integer, ByRef mmN1 As Integer, ByRef mmN As Integer)
         optR1 = 0 : optR = 0 : optN1 = 0 : optN = 0 : mmR1 = 0 : mmR = 0 : mmN1 = 0 : mmN = 0
         Dim cS, nS As Long
-        AHern(p1, p2, CSng(simA), CSng(1 - simB), cS, nS)
+        AHern(p1, p2, CSng(simAlpha), CSng(1 - simBeta), cS, nS)
         Dim optEN As Double = Double.MaxValue, mmEN As Double = Double.MaxValue
         Dim pr() As Double = {p1, p2}
         For bigN As Integer = 2 To CInt(2 * nS)
@@ -118,16 +118,16 @@ Module Mdl_PhaseII
                 Next
                 ' α(r1, N - 1) = π0^N for every r1, so a design with this (N, n1) needs it within α.
                 Dim r As Integer = bigN - 1
-                If RejectP(b, surv, 0, n1, n2, 0, r) > simA Then Continue For
+                If RejectP(b, surv, 0, n1, n2, 0, r) > simAlpha Then Continue For
                 Dim pet As Double = 0
                 For r1 As Integer = 0 To n1 - 1
                     ' r* never rises with r1, and r = r1 stays within α once r* fell below it.
                     If r < r1 Then r = r1
-                    Do While r > r1 AndAlso RejectP(b, surv, 0, n1, n2, r1, r - 1) <= simA
+                    Do While r > r1 AndAlso RejectP(b, surv, 0, n1, n2, r1, r - 1) <= simAlpha
                         r -= 1
                     Loop
                     pet += b(0, r1)
-                    If RejectP(b, surv, 1, n1, n2, r1, r) >= 1 - simB Then
+                    If RejectP(b, surv, 1, n1, n2, r1, r) >= 1 - simBeta Then
                         Dim en As Double = n1 + (1 - pet) * n2
                         If en < optEN - 0.000000001 Then
                             optEN = en : optR1 = r1 : optR = r : optN1 = n1 : optN = bigN
@@ -222,14 +222,14 @@ Module Mdl_PhaseII
     ''' (EDA), 1 the expected total study length (ETSL). nStage is the A'Hern N, which sets the
     ''' accrual rate N/DA. Returns C1, C2 and the stage-1 and total sample sizes.
     ''' </summary>
-    Public Sub CMsdesign(choice As Integer, nStage As Long, cmA As Double, cmB As Double, cmC As Double,
-        cmD As Double, cmE As Double, cmF As Double, ByRef cmOut1 As Double, ByRef cmOut2 As Double,
+    Public Sub CMsdesign(choice As Integer, nStage As Long, cmAlpha As Double, cmPower As Double, cmS0 As Double,
+        cmSA As Double, cmT As Double, cmDA As Double, ByRef cmC1 As Double, ByRef cmC2 As Double,
         ByRef nCM1 As Long, ByRef nCM2 As Long)
-        Dim za As Double = Z(1 - cmA)
+        Dim za As Double = Z(1 - cmAlpha)
         ' Information fraction p searched in [0.05, 0.95]; C2 in [z - 0.4, z - 0.001], since at C2 = z
         ' the C1 bisection fails and lower down the inner search runs to the p edge.
-        SurvDesign(choice, cmA, cmB, 0.05, 0.95, za - 0.4, za - 0.001, cmE, cmF, cmC, cmD)
-        SS_Results(nStage, cmOut1, cmOut2, nCM1, nCM2)
+        SurvDesign(choice, cmAlpha, cmPower, 0.05, 0.95, za - 0.4, za - 0.001, cmT, cmDA, cmS0, cmSA)
+        SS_Results(nStage, cmC1, cmC2, nCM1, nCM2)
     End Sub
 
     ''' <summary>
@@ -237,16 +237,16 @@ Module Mdl_PhaseII
     ''' the smallest n per arm (up to 5000) for which the best of g arms, rate p + D against p, has
     ''' the most responses, ties broken at random, with probability at least sweP. 0 if none.
     ''' </summary>
-    Public Function SWE_N(sweB As Single, sweA As Single, sweSteps As Long, sweP As Double) As Long
-        Dim pBest As Double = CDbl(sweB) + CDbl(sweA)
+    Public Function SWE_N(sweRate As Single, sweDiff As Single, sweGroups As Long, sweP As Double) As Long
+        Dim pBest As Double = CDbl(sweRate) + CDbl(sweDiff)
         For n As Long = 1 To 5000
             Dim pcs As Double = 0, cdf As Double = 0
             For x As Long = 0 To n
-                Dim bx As Double = BinPmf(n, x, sweB)
+                Dim bx As Double = BinPmf(n, x, sweRate)
                 ' The g - 1 other arms: j of them tie at x and the rest stay below it.
                 Dim win As Double = 0
-                For j As Long = 0 To sweSteps - 1
-                    win += Combination_X(sweSteps - 1, j) * bx ^ j * cdf ^ (sweSteps - 1 - j) / (j + 1)
+                For j As Long = 0 To sweGroups - 1
+                    win += Combination_X(sweGroups - 1, j) * bx ^ j * cdf ^ (sweGroups - 1 - j) / (j + 1)
                 Next
                 pcs += BinPmf(n, x, pBest) * win
                 cdf += bx

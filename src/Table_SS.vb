@@ -1680,32 +1680,32 @@ Public Class Table_SS
 
             Case 141
                 Dim nDose As Integer
-                Dim doseA, doseB As Single
+                Dim doseD, doseRatio As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 nDose = DGOption.Rows.Item(2).Cells(gCol).Value
-                doseA = DGOption.Rows.Item(3).Cells(gCol).Value
-                doseB = DGOption.Rows.Item(4).Cells(gCol).Value
+                doseD = DGOption.Rows.Item(3).Cells(gCol).Value
+                doseRatio = DGOption.Rows.Item(4).Cells(gCol).Value
                 If DGOption.Rows.Item(5).Cells(gCol).Value = "One-sided" Then
                     nSided = 1
                 Else
                     nSided = 2
                 End If
 
-                NT = DoseResponse(alpha, beta, nDose, doseA, doseB, nSided)
+                NT = DoseResponse(alpha, beta, nDose, doseD, doseRatio, nSided)
 
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(NT)
 
             Case 1421
                 Dim nDose As Integer
-                Dim refA, refB As Single
+                Dim piRef, piMin As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 nDose = DGOption.Rows.Item(2).Cells(gCol).Value
-                refA = DGOption.Rows.Item(3).Cells(gCol).Value
-                refB = DGOption.Rows.Item(4).Cells(gCol).Value
+                piRef = DGOption.Rows.Item(3).Cells(gCol).Value
+                piMin = DGOption.Rows.Item(4).Cells(gCol).Value
 
-                Call ToRef_Binary(alpha, beta, nDose, refA, refB, n1, n2, NT)
+                Call ToRef_Binary(alpha, beta, nDose, piRef, piMin, n1, n2, NT)
 
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(7).Cells(gCol).Value = CStr(n2)
@@ -1713,13 +1713,13 @@ Public Class Table_SS
 
             Case 1422
                 Dim nDose As Integer
-                Dim doseB As Single
+                Dim doseRatio As Single
                 alpha = DGOption.Rows.Item(0).Cells(gCol).Value
                 beta = 1 - CSng(DGOption.Rows.Item(1).Cells(gCol).Value)
                 nDose = DGOption.Rows.Item(2).Cells(gCol).Value
-                doseB = DGOption.Rows.Item(3).Cells(gCol).Value
+                doseRatio = DGOption.Rows.Item(3).Cells(gCol).Value
 
-                Call ToRef_Continuous(alpha, beta, nDose, doseB, n1, n2, NT)
+                Call ToRef_Continuous(alpha, beta, nDose, doseRatio, n1, n2, NT)
 
                 DGOption.Rows.Item(5).Cells(gCol).Value = CStr(n1)
                 DGOption.Rows.Item(6).Cells(gCol).Value = CStr(n2)
@@ -1945,7 +1945,7 @@ Public Class Table_SS
                 sweP = DGOption.Rows.Item(2).Cells(gCol).Value
                 sweGroups = DGOption.Rows.Item(3).Cells(gCol).Value
 
-                ' B is passed before A.
+                ' The rate is passed before the difference.
                 nSWE = SWE_N(sweRate, sweDiff, sweGroups, sweP)
 
                 DGOption.Rows.Item(5).Cells(gCol).Value = CStr(nSWE)
