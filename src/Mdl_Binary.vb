@@ -62,7 +62,7 @@ Module Mdl_Binary
         nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
         Dim phi As Double = ratio, gam As Double = gamma
         Dim za As Double = Z(1 - CDbl(alpha) / nSided), zb As Double = Z(1 - CDbl(beta))
-        Dim bigN As Double = 3 * (1 + phi) ^ 2 * (za + zb) ^ 2 / (phi * Math.Log(CDbl(orPlan)) ^ 2 * gam)
+        Dim bigN As Double = 3 * (1 + phi) ^ 2 * (za + zb) ^ 2 / (phi * Math.Log(orPlan) ^ 2 * gam)
         Call ComputeMN(bigN, ratio, n1, n2, NT)
     End Sub
 

@@ -8,7 +8,7 @@ Module Mdl_RepeatedNI
     Public Sub Prepost_Means(ByVal alpha As Single, ByVal beta As Single, ByVal meanDiff As Single,
         ByVal sd As Single, ByVal nPre As Integer, ByVal nPost As Integer, ByVal rho As Single, ByVal ratio As Single,
         ByVal nSided As Integer, ByRef n1 As Long, ByRef n2 As Long, ByRef NT As Long)
-        Dim r As Double = CDbl(rho)
+        Dim r As Double = rho
         Dim rMult As Double = (1 + (nPost - 1) * r) / nPost
         ' The baselines remove v*rho^2/(1 + (v-1)*rho) of the variance.
         If nPre >= 1 Then rMult -= nPre * r * r / (1 + (nPre - 1) * r)
@@ -35,7 +35,7 @@ Module Mdl_RepeatedNI
         ByVal sd As Single, ByVal rWeight As Single, ByVal ratio As Single, ByVal nSided As Integer, ByRef n1 As Long,
         ByRef n2 As Long, ByRef NT As Long)
         Dim k As Double = (CDbl(Z(1 - CDbl(alpha) / nSided)) + Z(1 - CDbl(beta))) ^ 2
-        Dim nS As Double = (1 + CDbl(ratio)) / ratio * k * CDbl(sd) ^ 2 * rWeight / CDbl(meanDiff) ^ 2
+        Dim nS As Double = (1 + CDbl(ratio)) / ratio * k * sd ^ 2 * rWeight / meanDiff ^ 2
         n1 = CLng(Math.Ceiling(nS))
         Call AdjustMandN(ratio, n1, n2, NT)
     End Sub
